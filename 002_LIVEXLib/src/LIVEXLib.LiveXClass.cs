@@ -16,6 +16,24 @@ namespace LIVEXLib
     public class LiveXClass : _DLiveX, LiveX, _DLiveXEvents_Event
     {
         /// <summary>
+        /// Properties read by Connect; the accessors are supplied by the component like the
+        /// methods below.
+        /// </summary>
+        [DispId(1)]
+        public virtual extern string IpAddress { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(2)]
+        public virtual extern string UserName { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(3)]
+        public virtual extern string Password { [return: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] get; [param: MarshalAs(UnmanagedType.BStr)] [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(4)]
+        public virtual extern short DefaultCam { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(5)]
+        public virtual extern bool FixSize { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(6)]
+        public virtual extern bool DisablePWD { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(7)]
+        public virtual extern bool AutoLogin { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        /// <summary>
         /// Each member is virtual extern with no body, and the runtime forwards the call to the
         /// component. The DispId must match the component's type library, because late-bound
         /// callers select the member by this number. Renumbering a DispId would send those calls to
@@ -403,5 +421,51 @@ namespace LIVEXLib
         public virtual extern int SetDVRInputActive(short Module, int InputMask, int Reserve1, int Reserve2);
         [DispId(0xa6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern int SetDVROutputActive(short Module, int OutMask, int Reserve1, int Reserve2);
+            /// <summary>
+        /// Events of the _DLiveXEvents source, added and removed through the component.
+        /// </summary>
+        public virtual extern event _DLiveXEvents_OnChangeCamErrEventHandler OnChangeCamErr;
+        public virtual extern event _DLiveXEvents_OnConnectEventHandler OnConnect;
+        public virtual extern event _DLiveXEvents_OnDisconnectEventHandler OnDisconnect;
+        public virtual extern event _DLiveXEvents_OnLButtonDownEventHandler OnLButtonDown;
+        public virtual extern event _DLiveXEvents_OnLoginOKEventHandler OnLoginOK;
+        public virtual extern event _DLiveXEvents_OnPlayEventHandler OnPlay;
+        public virtual extern event _DLiveXEvents_OnPlayErrorEventHandler OnPlayError;
+        public virtual extern event _DLiveXEvents_OnStopErrorEventHandler OnStopError;
+        public virtual extern event _DLiveXEvents_OnThreadExitEventHandler OnThreadExit;
+        public virtual extern event _DLiveXEvents_OnRButtonDownEventHandler OnRButtonDown;
+        public virtual extern event _DLiveXEvents_OnVideoLostEventHandler OnVideoLost;
+        public virtual extern event _DLiveXEvents_OnCameraNotReadyEventHandler OnCameraNotReady;
+        public virtual extern event _DLiveXEvents_OnDBClickEventHandler OnDBClick;
+        public virtual extern event _DLiveXEvents_OutControlTimeEventHandler OutControlTime;
+        public virtual extern event _DLiveXEvents_OnPTZTimeEventHandler OnPTZTime;
+        public virtual extern event _DLiveXEvents_OnSensorAlarmEventHandler OnSensorAlarm;
+        public virtual extern event _DLiveXEvents_OnReleasePTZEventHandler OnReleasePTZ;
+        public virtual extern event _DLiveXEvents_OnAudioErrorEventHandler OnAudioError;
+        public virtual extern event _DLiveXEvents_OnCntConnectEventHandler OnCntConnect;
+        public virtual extern event _DLiveXEvents_OnServerCloseEventHandler OnServerClose;
+        public virtual extern event _DLiveXEvents_OnLoginFailEventHandler OnLoginFail;
+        public virtual extern event _DLiveXEvents_OnChangeCamOKEventHandler OnChangeCamOK;
+        public virtual extern event _DLiveXEvents_OnMotionEventHandler OnMotion;
+        public virtual extern event _DLiveXEvents_OnGetPictureEventHandler OnGetPicture;
+        public virtual extern event _DLiveXEvents_OnSvrCamMotionEventHandler OnSvrCamMotion;
+        public virtual extern event _DLiveXEvents_OnIOEventEventHandler OnIOEvent;
+        public virtual extern event _DLiveXEvents_CountDownEventHandler CountDown;
+        public virtual extern event _DLiveXEvents_TooManyUsersEventHandler TooManyUsers;
+        public virtual extern event _DLiveXEvents_OnGuestTimeOutEventHandler OnGuestTimeOut;
+        public virtual extern event _DLiveXEvents_OnInvalidVersionEventHandler OnInvalidVersion;
+        public virtual extern event _DLiveXEvents_UpdateHTMLTitleEventHandler UpdateHTMLTitle;
+        public virtual extern event _DLiveXEvents_DataCallbackEventHandler DataCallback;
+        public virtual extern event _DLiveXEvents_NetworkSettingChangeEventHandler NetworkSettingChange;
+        public virtual extern event _DLiveXEvents_CFDiskFullEventHandler CFDiskFull;
+        public virtual extern event _DLiveXEvents_CompressDataCallbackEventHandler CompressDataCallback;
+        public virtual extern event _DLiveXEvents_SvrTypeEventHandler SvrType;
+        public virtual extern event _DLiveXEvents_SvrNotSupportEventHandler SvrNotSupport;
+        public virtual extern event _DLiveXEvents_OutputPinStatusChangeEventHandler OutputPinStatusChange;
+        public virtual extern event _DLiveXEvents_InputPinActiveChangeEventHandler InputPinActiveChange;
+        public virtual extern event _DLiveXEvents_OutputPinActiveChangeEventHandler OutputPinActiveChange;
+        public virtual extern event _DLiveXEvents_CamRecordStatusChangeEventHandler CamRecordStatusChange;
+        public virtual extern event _DLiveXEvents_IOMonitorActiveChangeEventHandler IOMonitorActiveChange;
+        public virtual extern event _DLiveXEvents_ScheduleActiveChangeEventHandler ScheduleActiveChange;
     }
 }

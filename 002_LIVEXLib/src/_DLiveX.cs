@@ -15,6 +15,31 @@ namespace LIVEXLib {
     public interface _DLiveX {
         
         /// <summary>
+        /// Connection settings of the control, read by Connect. Strings cross as BStr like the
+        /// method arguments below; DefaultCam is the one-based camera shown after login.
+        /// </summary>
+        [DispIdAttribute(1)]
+        string IpAddress { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispIdAttribute(2)]
+        string UserName { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispIdAttribute(3)]
+        string Password { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
+        
+        [DispIdAttribute(4)]
+        short DefaultCam { get; set; }
+        
+        [DispIdAttribute(5)]
+        bool FixSize { get; set; }
+        
+        [DispIdAttribute(6)]
+        bool DisablePWD { get; set; }
+        
+        [DispIdAttribute(7)]
+        bool AutoLogin { get; set; }
+        
+        /// <summary>
         /// Most members return bool; a false result is the control's own failure signal and no
         /// exception is raised for it, so callers must check the value.
         /// </summary>
@@ -541,5 +566,110 @@ namespace LIVEXLib {
         /// </summary>
         [DispIdAttribute(166)]
         int SetDVROutputActive(short Module, int OutMask, int Reserve1, int Reserve2);
+    }
+    
+    /// <summary>
+    /// Coclass interface of LiveXClass: the control's methods and properties joined with its
+    /// events, so a single reference reaches both.
+    /// </summary>
+    [GuidAttribute("0B9F12D3-C1CF-4B82-88E5-931370F4E22E")]
+    [CoClass(typeof(LiveXClass))]
+    [ComImport()]
+    public interface LiveX : _DLiveX, _DLiveXEvents_Event {
+    }
+    
+    /// <summary>
+    /// Managed view of the _DLiveXEvents source: one .NET event per event method, typed with the
+    /// delegates of Interop.LIVEXLib.cs.
+    /// </summary>
+    [ComVisible(false)]
+    [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
+    public interface _DLiveXEvents_Event {
+        
+        event _DLiveXEvents_OnChangeCamErrEventHandler OnChangeCamErr;
+        
+        event _DLiveXEvents_OnConnectEventHandler OnConnect;
+        
+        event _DLiveXEvents_OnDisconnectEventHandler OnDisconnect;
+        
+        event _DLiveXEvents_OnLButtonDownEventHandler OnLButtonDown;
+        
+        event _DLiveXEvents_OnLoginOKEventHandler OnLoginOK;
+        
+        event _DLiveXEvents_OnPlayEventHandler OnPlay;
+        
+        event _DLiveXEvents_OnPlayErrorEventHandler OnPlayError;
+        
+        event _DLiveXEvents_OnStopErrorEventHandler OnStopError;
+        
+        event _DLiveXEvents_OnThreadExitEventHandler OnThreadExit;
+        
+        event _DLiveXEvents_OnRButtonDownEventHandler OnRButtonDown;
+        
+        event _DLiveXEvents_OnVideoLostEventHandler OnVideoLost;
+        
+        event _DLiveXEvents_OnCameraNotReadyEventHandler OnCameraNotReady;
+        
+        event _DLiveXEvents_OnDBClickEventHandler OnDBClick;
+        
+        event _DLiveXEvents_OutControlTimeEventHandler OutControlTime;
+        
+        event _DLiveXEvents_OnPTZTimeEventHandler OnPTZTime;
+        
+        event _DLiveXEvents_OnSensorAlarmEventHandler OnSensorAlarm;
+        
+        event _DLiveXEvents_OnReleasePTZEventHandler OnReleasePTZ;
+        
+        event _DLiveXEvents_OnAudioErrorEventHandler OnAudioError;
+        
+        event _DLiveXEvents_OnCntConnectEventHandler OnCntConnect;
+        
+        event _DLiveXEvents_OnServerCloseEventHandler OnServerClose;
+        
+        event _DLiveXEvents_OnLoginFailEventHandler OnLoginFail;
+        
+        event _DLiveXEvents_OnChangeCamOKEventHandler OnChangeCamOK;
+        
+        event _DLiveXEvents_OnMotionEventHandler OnMotion;
+        
+        event _DLiveXEvents_OnGetPictureEventHandler OnGetPicture;
+        
+        event _DLiveXEvents_OnSvrCamMotionEventHandler OnSvrCamMotion;
+        
+        event _DLiveXEvents_OnIOEventEventHandler OnIOEvent;
+        
+        event _DLiveXEvents_CountDownEventHandler CountDown;
+        
+        event _DLiveXEvents_TooManyUsersEventHandler TooManyUsers;
+        
+        event _DLiveXEvents_OnGuestTimeOutEventHandler OnGuestTimeOut;
+        
+        event _DLiveXEvents_OnInvalidVersionEventHandler OnInvalidVersion;
+        
+        event _DLiveXEvents_UpdateHTMLTitleEventHandler UpdateHTMLTitle;
+        
+        event _DLiveXEvents_DataCallbackEventHandler DataCallback;
+        
+        event _DLiveXEvents_NetworkSettingChangeEventHandler NetworkSettingChange;
+        
+        event _DLiveXEvents_CFDiskFullEventHandler CFDiskFull;
+        
+        event _DLiveXEvents_CompressDataCallbackEventHandler CompressDataCallback;
+        
+        event _DLiveXEvents_SvrTypeEventHandler SvrType;
+        
+        event _DLiveXEvents_SvrNotSupportEventHandler SvrNotSupport;
+        
+        event _DLiveXEvents_OutputPinStatusChangeEventHandler OutputPinStatusChange;
+        
+        event _DLiveXEvents_InputPinActiveChangeEventHandler InputPinActiveChange;
+        
+        event _DLiveXEvents_OutputPinActiveChangeEventHandler OutputPinActiveChange;
+        
+        event _DLiveXEvents_CamRecordStatusChangeEventHandler CamRecordStatusChange;
+        
+        event _DLiveXEvents_IOMonitorActiveChangeEventHandler IOMonitorActiveChange;
+        
+        event _DLiveXEvents_ScheduleActiveChangeEventHandler ScheduleActiveChange;
     }
 }
