@@ -1,6 +1,10 @@
 namespace AxLIVEXLib
 {
     using System;
+    using System.Drawing;
+    using System.Linq;
+    using System.Reflection;
+    using System.Reflection.Emit;
     using System.Runtime.InteropServices;
     using System.Runtime.InteropServices.ComTypes;
     using System.Windows.Forms;
@@ -406,14 +410,59 @@ namespace AxLIVEXLib
         }
 
         /// <summary>
+        /// Mono's AxHost has no ActiveX support: it refuses a window and throws from the Control
+        /// members below. There the wrapper uses Control's own implementation of them.
+        /// </summary>
+        private static readonly bool axHostUnsupported = Type.GetType("Mono.Runtime") != null;
+
+        private delegate bool MessageFunc(Control control, ref Message m);
+
+        private delegate void MessageAction(Control control, ref Message m);
+
+        private static readonly Action<Control> controlCreateHandle = ControlImplementation<Action<Control>>("CreateHandle");
+        private static readonly Action<Control, EventArgs> controlOnHandleCreated = ControlImplementation<Action<Control, EventArgs>>("OnHandleCreated");
+        private static readonly Action<Control, EventArgs> controlOnLostFocus = ControlImplementation<Action<Control, EventArgs>>("OnLostFocus");
+        private static readonly Action<Control, bool> controlSetVisibleCore = ControlImplementation<Action<Control, bool>>("SetVisibleCore");
+        private static readonly Func<Control, char, bool> controlIsInputChar = ControlImplementation<Func<Control, char, bool>>("IsInputChar");
+        private static readonly Func<Control, char, bool> controlProcessMnemonic = ControlImplementation<Func<Control, char, bool>>("ProcessMnemonic");
+        private static readonly MessageFunc controlPreProcessMessage = ControlImplementation<MessageFunc>("PreProcessMessage");
+        private static readonly MessageAction controlWndProc = ControlImplementation<MessageAction>("WndProc");
+        private static readonly Func<Control, Rectangle, SizeF, BoundsSpecified, Rectangle> controlGetScaledBounds = ControlImplementation<Func<Control, Rectangle, SizeF, BoundsSpecified, Rectangle>>("GetScaledBounds");
+
+        /// <summary>
+        /// A delegate that calls Control's implementation of the named method without virtual
+        /// dispatch, as base.base would; the delegate's first parameter is the control.
+        /// </summary>
+        private static T ControlImplementation<T>(string name)
+        {
+            MethodInfo invoke = typeof(T).GetMethod("Invoke");
+            Type[] parameters = invoke.GetParameters().Select(p => p.ParameterType).ToArray();
+            MethodInfo method = typeof(Control).GetMethod(name, BindingFlags.Instance | BindingFlags.Public | BindingFlags.NonPublic, null, parameters.Skip(1).ToArray(), null);
+            DynamicMethod call = new DynamicMethod(name, invoke.ReturnType, parameters, typeof(AxLiveX), true);
+            ILGenerator il = call.GetILGenerator();
+            for (short i = 0; i < parameters.Length; i++)
+            {
+                il.Emit(OpCodes.Ldarg, i);
+            }
+            il.Emit(OpCodes.Call, method);
+            il.Emit(OpCodes.Ret);
+            return (T)(object)call.CreateDelegate(typeof(T));
+        }
+
+        /// <summary>
         /// Where AxHost made no control, makes it from its ProgId when the window is created,
         /// attaches it and its sink, and, where the control is itself a window, fills the client
         /// area with it as in-place activation would.
         /// </summary>
-        protected override void OnHandleCreated(EventArgs e)
+        protected override void CreateHandle()
         {
-            base.OnHandleCreated(e);
-            if (this.ocx == null && this.GetOcx() == null)
+            if (!axHostUnsupported)
+            {
+                base.CreateHandle();
+                return;
+            }
+            controlCreateHandle(this);
+            if (this.ocx == null)
             {
                 this.madeOcx = Microsoft.VisualBasic.Interaction.CreateObject("LIVEX.LiveXCtrl.1");
                 this.AttachInterfaces();
@@ -425,6 +474,46 @@ namespace AxLIVEXLib
                     this.Controls.Add(window);
                 }
             }
+        }
+
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            if (axHostUnsupported) controlOnHandleCreated(this, e); else base.OnHandleCreated(e);
+        }
+
+        protected override void OnLostFocus(EventArgs e)
+        {
+            if (axHostUnsupported) controlOnLostFocus(this, e); else base.OnLostFocus(e);
+        }
+
+        protected override void SetVisibleCore(bool value)
+        {
+            if (axHostUnsupported) controlSetVisibleCore(this, value); else base.SetVisibleCore(value);
+        }
+
+        protected override bool IsInputChar(char charCode)
+        {
+            return axHostUnsupported ? controlIsInputChar(this, charCode) : base.IsInputChar(charCode);
+        }
+
+        protected override bool ProcessMnemonic(char charCode)
+        {
+            return axHostUnsupported ? controlProcessMnemonic(this, charCode) : base.ProcessMnemonic(charCode);
+        }
+
+        public override bool PreProcessMessage(ref Message msg)
+        {
+            return axHostUnsupported ? controlPreProcessMessage(this, ref msg) : base.PreProcessMessage(ref msg);
+        }
+
+        protected override void WndProc(ref Message m)
+        {
+            if (axHostUnsupported) controlWndProc(this, ref m); else base.WndProc(ref m);
+        }
+
+        protected override Rectangle GetScaledBounds(Rectangle bounds, SizeF factor, BoundsSpecified specified)
+        {
+            return axHostUnsupported ? controlGetScaledBounds(this, bounds, factor, specified) : base.GetScaledBounds(bounds, factor, specified);
         }
 
         protected override void Dispose(bool disposing)
