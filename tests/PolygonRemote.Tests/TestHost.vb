@@ -49,12 +49,15 @@ Friend Module TestHost
         Return condition()
     End Function
 
-    ''' <summary>Runs the action from the message loop once a form of type T is open (a modal dialog).</summary>
-    Public Sub WhenOpen(Of T As Form)(ByVal action As Action(Of T))
+    ''' <summary>
+    ''' Runs the action from the message loop once a form of type T (that also meets the condition, if
+    ''' given) is open, as a modal dialog or a message box is.
+    ''' </summary>
+    Public Sub WhenOpen(Of T As Form)(ByVal action As Action(Of T), Optional ByVal condition As Func(Of Form, Boolean) = Nothing)
         Dim timer As New Timer With {.Interval = 50}
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
-                                       If TypeOf f Is T AndAlso f.Visible Then
+                                       If TypeOf f Is T AndAlso f.Visible AndAlso (condition Is Nothing OrElse condition(f)) Then
                                            timer.Stop()
                                            action(DirectCast(f, T))
                                            Exit For
@@ -62,6 +65,14 @@ Friend Module TestHost
                                    Next
                                End Sub
         timer.Start()
+    End Sub
+
+    ''' <summary>Closes the next message box (under Mono a form of the internal type MessageBoxForm).</summary>
+    Public Sub WhenMessageBox(ByVal action As Action(Of Form))
+        WhenOpen(Of Form)(Sub(f)
+                              action(f)
+                              f.Close()
+                          End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
     End Sub
 
     Public Sub CloseAll()
@@ -104,8 +115,13 @@ Public Class Recorder
     End Property
 
     Public Function Said(ByVal text As String) As Boolean
+        Return Count(text) > 0
+    End Function
+
+    ''' <summary>How many of the lines printed so far hold the text.</summary>
+    Public Function Count(ByVal text As String) As Integer
         SyncLock Lines
-            Return Lines.Exists(Function(l) l.Contains(text))
+            Return Lines.FindAll(Function(l) l.Contains(text)).Count
         End SyncLock
     End Function
 
