@@ -43,6 +43,11 @@ namespace AxLIVEXLib
 
         private LIVEXLib._DLiveX Ocx(string name, ActiveXInvokeKind kind)
         {
+            // Mono makes no window for a hidden control, and the control comes with the window.
+            if (this.ocx == null && axHostUnsupported && !this.IsHandleCreated && !this.IsDisposed)
+            {
+                this.CreateHandle();
+            }
             if (this.ocx == null)
             {
                 throw new InvalidActiveXStateException(name, kind);
