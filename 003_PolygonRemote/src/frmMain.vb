@@ -76,6 +76,9 @@ Public Class frmMain
         End If
 
         Ready = False
+        ' White is the idle mode (see the class summary). frmMain_Activated sets it only on a first
+        ' run that restores no view, and StartWithF1 off skips that run.
+        ComboBox1.BackColor = Color.White
         LiveX1.FixSize = True 'Do not auto-resize when window changes
         LiveX1.DisablePWD = True 'Do not prompt for password
         LiveX1.AutoLogin = True 'Automatically connect when streaming started
@@ -184,6 +187,7 @@ Public Class frmMain
         ' GetCamCount is treated as a bit mask in which the rightmost binary digit is camera 1.
         ' For example 5 gives "101", which lists cameras 1 and 3.
         BinaryFlag = ConvertDecimalToBinary(LiveX1.GetCamCount())
+        ComboBox1.Items.Clear()
 
         For i = 0 To (BinaryFlag.Length - 1)
             ' Reads from the right so that index i matches bit i, lowest bit first.
@@ -311,14 +315,15 @@ Public Class frmMain
         'Handle keytyping, so they are like the DVR
         Dim KeyValue As Integer = e.KeyCode
 
-        ' Up on the first camera and Down on the last wrap around, as on the recorder.
-        If KeyValue = 38 And ComboBox1.SelectedIndex = 0 Then 'up arrow
+        ' Up on the first camera and Down on the last wrap around, as on the recorder, except in
+        ' PTZ mode, where the arrows drive the camera.
+        If KeyValue = 38 And ComboBox1.SelectedIndex = 0 And ComboBox1.BackColor <> Color.Red Then 'up arrow
             ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
             e.Handled = True
             Exit Sub
         End If
 
-        If KeyValue = 40 And ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1 Then 'down arrow
+        If KeyValue = 40 And ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1 And ComboBox1.BackColor <> Color.Red Then 'down arrow
             ComboBox1.SelectedIndex = 0
             e.Handled = True
             Exit Sub
@@ -465,7 +470,7 @@ Public Class frmMain
             e.Handled = True
         End If
 
-        If KeyValue = 65 And ComboBox1.Text <> "" And ComboBox1.Text <> "Camera 1.2.3.4....." Then
+        If KeyValue = 65 And ComboBox1.Text <> "" And ComboBox1.Text <> "Camera 1,2,3,4....." Then
             GetAutoScanData()
             If NumAutoScanEntries <> 0 Then
                 If ComboBox1.BackColor = Color.Red Or ComboBox1.BackColor = Color.White Then
@@ -831,7 +836,7 @@ Public Class frmMain
     End Sub
 
     Private Sub toolAutoScan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolAutoScan.Click
-        If ComboBox1.Text <> "" And ComboBox1.Text <> "Camera 1.2.3.4....." Then
+        If ComboBox1.Text <> "" And ComboBox1.Text <> "Camera 1,2,3,4....." Then
             GetAutoScanData()
             If NumAutoScanEntries <> 0 Then
                 If ComboBox1.BackColor = Color.Red Or ComboBox1.BackColor = Color.White Then
@@ -1313,7 +1318,7 @@ Public Class frmMain
     Private Sub LiveXArrayProvider1_OnDisconnect(ByVal ctl As AxLIVEXLib.AxLiveX) Handles LiveXArrayProvider1.OnDisconnect
         ' Cameras in a multi view reconnect on their own after any drop. Only a control tagged
         ' "Disconnect" by CloseAllExistingMultiWindows stays down.
-        If Not (ctl.Tag = "Disconnect") Then
+        If Not (CStr(ctl.Tag) = "Disconnect") Then
             ctl.Connect()
         End If
     End Sub
