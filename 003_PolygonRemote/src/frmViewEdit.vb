@@ -564,6 +564,7 @@ Public Class frmViewEdit
         ' "Loading Camera..." means this login came from a camera pick, so that camera plays.
         ' Otherwise the login came from a host change, and only the camera list is refreshed.
         If lblConnectInfo.Text = "Loading Camera..." Then
+            Me.comboCam.SelectedIndex = Me.LiveX1GetNames.GetCurCam
             Timer1.Stop()
             timerCount = 0
             lblConnectInfo.Visible = False
@@ -609,7 +610,7 @@ Public Class frmViewEdit
             comboCam.Refresh()
 
             'Change the camera on the server.
-            Me.LiveX1GetNames.DefaultCam = Me.comboCam.SelectedIndex
+            Me.LiveX1GetNames.DefaultCam = Me.comboCam.SelectedIndex + 1
             ' Host entries are comma-separated: field 0 is the display address, 1 the IP address,
             ' 2 the user and 3 the password.
             Me.LiveX1GetNames.IpAddress = Split(MultiText(CInt(strServerNum)), ",").GetValue(1)
@@ -1140,15 +1141,13 @@ Public Class frmViewEdit
         Dim setfrm As New frmSettings
         setfrm.ShowDialog()
         Me.comboHost.Items.Clear()
-        ' After the settings dialog, item 0 is the default name. Host entries are then numbered
-        ' from 2, and only MultiHostF1 to MultiHostF10 are reread.
-        Me.comboHost.Items.Add("1" & "-" & GetSetting(Application.ProductName, "Settings", "DEFAULTNAME", ""))
-        For I As Integer = 0 To 9
+        ' The hosts are reread and numbered as in frmViewEdit_Load.
+        For I As Integer = 0 To 128
             MultiText.SetValue(GetSetting(Application.ProductName, "Settings", "MultiHostF" & (I + 1).ToString), I)
             If Not MultiText.GetValue(I) = "" Then
                 Dim strienotokenserveradress = CStr(MultiText.GetValue(I))
                 Dim strtokenhostaddress As String = CStr(strienotokenserveradress.Split(",").GetValue(0))
-                Me.comboHost.Items.Add(CStr((I + 2).ToString + "-" + strtokenhostaddress.TrimStart(" ")))
+                Me.comboHost.Items.Add(CStr((I + 1).ToString + "-" + strtokenhostaddress.TrimStart(" ")))
             End If
         Next I
         If comboHost.Items.Count > 0 Then 'If there's an item, lets set it to the first one in the list
@@ -1201,6 +1200,7 @@ Public Class frmViewEdit
 
     Private Sub LiveX1GetNames_OnServerClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles LiveX1GetNames.OnServerClose
         Timer1.Stop()
+        lblConnectInfo.Visible = True
         lblConnectInfo.Text = "Server Closed!"
     End Sub
 
@@ -1240,7 +1240,7 @@ Public Class frmViewEdit
             Me.LiveX1GetNames.ChangeSizeX(116, 90)
 
             'Make the connection
-            Me.LiveX1GetNames.DefaultCam = Me.comboCam.SelectedIndex
+            Me.LiveX1GetNames.DefaultCam = Me.comboCam.SelectedIndex + 1
             Dim ServerNumStr As String = CStr(Me.comboHost.SelectedIndex)
             Me.LiveX1GetNames.IpAddress = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(1)
             Me.LiveX1GetNames.UserName = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(2)
