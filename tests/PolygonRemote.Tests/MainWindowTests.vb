@@ -3,20 +3,19 @@ Imports PolygonRemote
 
 ''' <summary>Jobs 3 to 12: the main window, driven through its camera list, toolbar and View menu.</summary>
 Public Class MainWindowTests
-    Implements IDisposable
+    Inherits ProgramTest
 
     Private Const View As String = "Three~3~0,2,Yard,12,281,640,240,1~1,0,Gate,332,41,320,240,1~0,0,Lobby,12,41,320,240,1"
     Private ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "snaps-" & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
-        ResetSettings()
         IO.Directory.CreateDirectory(Folder)
         SetOption("SAVEPATH", Folder)
         SetOption("ShowSave", False)
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
+    Public Overrides Sub Dispose()
+        MyBase.Dispose()
         IO.Directory.Delete(Folder, True)
     End Sub
 

@@ -2,15 +2,7 @@ Imports PolygonRemote
 
 ''' <summary>Jobs 2, 18 and 19: the settings dialog, and the trial check it serves.</summary>
 Public Class SettingsTests
-    Implements IDisposable
-
-    Public Sub New()
-        ResetSettings()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits ProgramTest
 
     Private Shared Sub EnterHost(ByVal dlg As frmSettings, ByVal slot As Integer, ByVal ParamArray fields() As String)
         dlg.cboHostSlot.SelectedIndex = slot - 1

@@ -2,15 +2,7 @@ Imports PolygonRemote
 
 ''' <summary>Job 1: the start, and the trial check that the start runs.</summary>
 Public Class StartTests
-    Implements IDisposable
-
-    Public Sub New()
-        ResetSettings()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
+    Inherits ProgramTest
 
     <Fact>
     Public Sub Start_RestoresSizeAndLastHost_AndCountsTheUse()

@@ -82,6 +82,19 @@ Friend Module TestHost
     End Sub
 End Module
 
+''' <summary>Base of the test classes: each test starts from fresh settings and leaves no form open.</summary>
+Public MustInherit Class ProgramTest
+    Implements IDisposable
+
+    Protected Sub New()
+        ResetSettings()
+    End Sub
+
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
+        CloseAll()
+    End Sub
+End Class
+
 ''' <summary>The recorder stand-in, started on a free loopback port; its output lines are kept.</summary>
 Public Class Recorder
     Implements IDisposable

@@ -4,18 +4,10 @@ Imports PolygonRemote
 
 ''' <summary>Jobs 13 to 17: the view editor (frmViewEdit) and its name dialog (frmSaveView).</summary>
 Public Class ViewEditTests
-    Implements IDisposable
+    Inherits ProgramTest
 
     ''' <summary>A host address where nothing listens.</summary>
     Private Const Nowhere As String = "Nowhere,127.0.0.1:1,admin,1234,1"
-
-    Public Sub New()
-        ResetSettings()
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        CloseAll()
-    End Sub
 
     Private Shared Function Editor(ByVal ParamArray hosts() As String) As frmViewEdit
         For i As Integer = 0 To hosts.Length - 1
