@@ -1141,10 +1141,12 @@ Public Class frmViewEdit
         Dim setfrm As New frmSettings
         setfrm.ShowDialog()
         Me.comboHost.Items.Clear()
-        ' The hosts are reread and numbered as in frmViewEdit_Load.
+        ' After the settings dialog, item 0 is host 1 under its name DEFAULTNAME. Every host is
+        ' reread, and the others are numbered from 2 as in frmViewEdit_Load.
+        Me.comboHost.Items.Add("1" & "-" & GetSetting(Application.ProductName, "Settings", "DEFAULTNAME", ""))
         For I As Integer = 0 To 128
             MultiText.SetValue(GetSetting(Application.ProductName, "Settings", "MultiHostF" & (I + 1).ToString), I)
-            If Not MultiText.GetValue(I) = "" Then
+            If I > 0 And Not MultiText.GetValue(I) = "" Then
                 Dim strienotokenserveradress = CStr(MultiText.GetValue(I))
                 Dim strtokenhostaddress As String = CStr(strienotokenserveradress.Split(",").GetValue(0))
                 Me.comboHost.Items.Add(CStr((I + 1).ToString + "-" + strtokenhostaddress.TrimStart(" ")))
