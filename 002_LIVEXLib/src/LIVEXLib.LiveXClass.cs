@@ -421,7 +421,7 @@ namespace LIVEXLib
         public virtual extern int SetDVRInputActive(short Module, int InputMask, int Reserve1, int Reserve2);
         [DispId(0xa6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)]
         public virtual extern int SetDVROutputActive(short Module, int OutMask, int Reserve1, int Reserve2);
-            /// <summary>
+        /// <summary>
         /// Events of the _DLiveXEvents source, added and removed through the component.
         /// </summary>
         public virtual extern event _DLiveXEvents_OnChangeCamErrEventHandler OnChangeCamErr;
