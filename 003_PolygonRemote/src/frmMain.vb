@@ -323,7 +323,7 @@ Public Class frmMain
             Exit Sub
         End If
 
-        If KeyValue = 40 And ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1 And ComboBox1.BackColor <> Color.Red Then 'down arrow
+        If KeyValue = 40 And ComboBox1.Items.Count > 0 And ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1 And ComboBox1.BackColor <> Color.Red Then 'down arrow
             ComboBox1.SelectedIndex = 0
             e.Handled = True
             Exit Sub

@@ -90,6 +90,19 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub Keys_DownAfterDisconnect_LeavesTheEmptyListAlone()
+        Using rec As New Recorder("--user admin --password 1234 Lobby Door")
+            SetHost(1, "Front," & rec.Address & ",admin,1234,1")
+            Dim frm As frmMain = Open()
+
+            Press(frm, Keys.D)
+            Assert.True(WaitFor(Function() frm.ComboBox1.Items.Count = 0))
+            Press(frm, Keys.Down)
+            Assert.Equal(-1, frm.ComboBox1.SelectedIndex)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub Keys_FullScreenAndDoubleClick_StayOnTop_SettingsNewWindowAndExit()
         Using rec As New Recorder("--user admin --password 1234 Lobby")
             SetHost(1, "Front," & rec.Address & ",admin,1234,1")
