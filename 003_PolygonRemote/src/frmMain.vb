@@ -211,6 +211,7 @@ Public Class frmMain
         ComboBox1.Items.Clear()
 
         Ready = True
+        LoggedIn = False
 
         LiveX1.DestroyX()
 

@@ -244,6 +244,27 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
+    Public Sub AutoScan_PausesOnDisconnect_AndGoesOnAfterConnect()
+        Using rec As New Recorder("--user admin --password 1234 Lobby Door")
+            SetHost(1, "Front," & rec.Address & ",admin,1234,1")
+            SetOption("AutoScan1", "Lobby,1,1,1")
+            SetOption("AutoScan2", "Door,1,2,1")
+            Dim frm As frmMain = Open()
+
+            Press(frm, Keys.A)
+            Assert.True(WaitFor(Function() rec.Said("camera 2 (Door)")))
+            Press(frm, Keys.D)
+            Assert.True(WaitFor(Function() frm.ComboBox1.Items.Count = 0))
+            Dim switches As Integer = rec.Count("camera 2 (Door)")
+            ' Several scan ticks pass while disconnected.
+            WaitFor(Function() False, 3)
+
+            Press(frm, Keys.C)
+            Assert.True(WaitFor(Function() rec.Count("camera 2 (Door)") > switches))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AutoScan_BeforeTheFirstLogin_DoesNotStart()
         SetHost(1, "Front,127.0.0.1:1,admin,1234,1")
         SetOption("AutoScan1", "Lobby,1,1,1")
