@@ -3,7 +3,7 @@ Imports AxLIVEXLib
 ''' <summary>
 ''' Canvas editor for camera layouts. Each tile is an element of PictureBoxArray1 with the Tag
 ''' "hostIndex,camIndex,camName". Here camIndex is the zero-based comboCam position, and hostIndex
-''' is the comboHost position.
+''' is the MultiText index of the host, as frmMain reads it (see HostIndex).
 ''' </summary>
 Public Class frmViewEdit
     Public X1, Y1 As Integer
@@ -97,8 +97,6 @@ Public Class frmViewEdit
             If Not MultiText.GetValue(I) = "" Then
                 Dim strienotokeninfo = CStr(MultiText.GetValue(I))
                 Dim strserveradress As String = CStr(strienotokeninfo.Split(",").GetValue(0))
-                ' A comboHost position is later used as a MultiText index. The two agree only
-                ' while no empty MultiHostF entry comes before a filled one.
                 comboHost.Items.Add((I + 1).ToString + "-" + strserveradress.TrimStart(" "))
             End If
         Next I
@@ -204,7 +202,7 @@ Public Class frmViewEdit
         If Me.btnNewCam.Text = "Save" Then
             ' Only reached after Change was picked. The selected box keeps its place and size and
             ' takes the host and camera now shown in the combos.
-            Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Tag = Me.comboHost.SelectedIndex & "," & Me.comboCam.SelectedIndex & "," & Split(Me.comboCam.Text, " - ").GetValue(1)
+            Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Tag = HostIndex() & "," & Me.comboCam.SelectedIndex & "," & Split(Me.comboCam.Text, " - ").GetValue(1)
             Me.btnNewCam.Text = "Add Camera"
             PaintDataOnPicture()
         Else
@@ -220,7 +218,7 @@ Public Class frmViewEdit
             End If
 
             'Place new camera
-            AddNewCameraToCanvas(CameraStartSizeX, CameraStartSizeY, Me.comboHost.SelectedIndex & "," & Me.comboCam.SelectedIndex & "," & Split(Me.comboCam.Text, " - ").GetValue(1), 335, 173)
+            AddNewCameraToCanvas(CameraStartSizeX, CameraStartSizeY, HostIndex() & "," & Me.comboCam.SelectedIndex & "," & Split(Me.comboCam.Text, " - ").GetValue(1), 335, 173)
             'If more cameras are left in the list, up the selected index by 1.
             If Not (Me.comboCam.Items.Count = Me.comboCam.SelectedIndex + 1) Then
                 Me.comboCam.SelectedIndex += 1
@@ -228,9 +226,9 @@ Public Class frmViewEdit
 
             'Set texted values
             Dim CamInfo As String = Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Tag
-            ' CamInfo's first two fields are list positions, so these lookups need the same
-            ' comboHost and comboCam contents as when the tag was made.
-            Me.lblHost.Text = "Host: " & (Me.comboHost.Items(CInt(Split(CamInfo, ",").GetValue(0))))
+            ' CamInfo's camera field is a list position, so this lookup needs the same comboCam
+            ' contents as when the tag was made.
+            Me.lblHost.Text = "Host: " & HostItem(Split(CamInfo, ",").GetValue(0))
             Me.lblCamera.Text = (Me.comboCam.Items(CInt(Split(CamInfo, ",").GetValue(1))) & " - ") & Split(CamInfo, ",").GetValue(2)
             Me.lblSize.Text = "Size:" & Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Width & "x" & Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Height
             ' Location is shown relative to the drag bounds' top-left (15, 44), so a box pushed
@@ -280,7 +278,7 @@ Public Class frmViewEdit
                 ' The hidden index-0 box has no Tag, so it throws here and is skipped by the
                 ' Catch. Tags whose indexes are out of range for the current lists are skipped the
                 ' same way.
-                strHostInfo = CStr(Me.comboHost.Items(pb.Tag.Split(",").GetValue(0))) 'From cameratag, get host
+                strHostInfo = CStr(HostItem(pb.Tag.Split(",").GetValue(0))) 'From cameratag, get host
                 strienotokeeninfo = CInt(pb.Tag.Split(",").GetValue(1) + 1).ToString + " - " & pb.Tag.Split(",").GetValue(2) 'Define Current Cam #
                 If strHostInfo = Me.comboHost.Text Then 'If the host in the tag and the host box match
                     ' When the box's host is the one connected, the name stored in the tag is
@@ -325,7 +323,7 @@ Public Class frmViewEdit
 
         'Set texted values
         CamInfoData = CStr(Me.PictureBoxArray1(pbxsel).Tag)
-        Me.lblHost.Text = "Host: " & (Me.comboHost.Items(CInt(Split(CamInfoData, ",").GetValue(0))))
+        Me.lblHost.Text = "Host: " & HostItem(Split(CamInfoData, ",").GetValue(0))
         Me.lblCamera.Text = CInt(Split(CamInfoData, ",").GetValue(1) + 1).ToString + " - " & Split(CamInfoData, ",").GetValue(2)
         Me.lblSize.Text = "Size:" & Me.PictureBoxArray1(pbxsel).Width & "x" & Me.PictureBoxArray1(pbxsel).Height
         Me.lblLocation.Text = "Location: " & (Me.PictureBoxArray1(pbxsel).Location.X - 15) & "x" & (Me.PictureBoxArray1(pbxsel).Location.Y - 44)
@@ -432,7 +430,7 @@ Public Class frmViewEdit
 
         'Set texted values
         StrieInfo = CStr(Me.PictureBoxArray1(CInt(pbxselMove)).Tag)
-        Me.lblHost.Text = "Host: " & (Me.comboHost.Items(CInt(Split(StrieInfo, ",").GetValue(0))))
+        Me.lblHost.Text = "Host: " & HostItem(Split(StrieInfo, ",").GetValue(0))
         Me.lblCamera.Text = CInt(Split(StrieInfo, ",").GetValue(1) + 1).ToString + " - " & Split(StrieInfo, ",").GetValue(2)
         Me.lblSize.Text = "Size:" & Me.PictureBoxArray1(CInt(pbxselMove)).Width & "x" & Me.PictureBoxArray1(CInt(pbxselMove)).Height
         Me.lblLocation.Text = "Location: " & (Me.PictureBoxArray1(CInt(pbxselMove)).Location.X - 15) & "x" & (Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y - 44)
@@ -584,9 +582,22 @@ Public Class frmViewEdit
         End If
     End Sub
 
+    ''' <summary>
+    ''' comboHost lists only the filled host slots, each as "N-name" for MultiHostFN, which is
+    ''' MultiText(N - 1). HostIndex gives the chosen host's MultiText index, and HostItem the list
+    ''' entry of a MultiText index, so an empty slot before a filled one shifts nothing.
+    ''' </summary>
+    Private Function HostIndex() As Integer
+        Return CInt(Split(CStr(Me.comboHost.SelectedItem), "-").GetValue(0)) - 1
+    End Function
+
+    Private Function HostItem(ByVal Index As Object) As Object
+        Return Me.comboHost.Items(Me.comboHost.FindString((CInt(Index) + 1) & "-"))
+    End Function
+
     Private Sub comboHost_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboHost.SelectedIndexChanged
         timerCount = 0
-        Dim strServerNum As String = CStr(Me.comboHost.SelectedIndex)
+        Dim strServerNum As String = CStr(HostIndex())
         ' Ready is True only before the first connect and after OnDisconnect. While False, a host
         ' change just drops an existing login, and a new connection needs a later selection.
         If Ready = True Then
@@ -1243,7 +1254,7 @@ Public Class frmViewEdit
 
             'Make the connection
             Me.LiveX1GetNames.DefaultCam = Me.comboCam.SelectedIndex + 1
-            Dim ServerNumStr As String = CStr(Me.comboHost.SelectedIndex)
+            Dim ServerNumStr As String = CStr(HostIndex())
             Me.LiveX1GetNames.IpAddress = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(1)
             Me.LiveX1GetNames.UserName = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(2)
             Me.LiveX1GetNames.Password = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(3)

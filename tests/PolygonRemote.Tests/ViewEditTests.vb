@@ -53,6 +53,20 @@ Public Class ViewEditTests
     End Sub
 
     <Fact>
+    Public Sub HostAfterAnEmptySlot_IsTheOneConnected_TaggedAndShown()
+        Using back As New Recorder("--user admin --password 1234 Gate Dock")
+            Dim frm As frmViewEdit = Editor("", "Back," & back.Address & ",admin,1234,1")
+            Assert.Equal({"2-Back"}, frm.comboHost.Items.Cast(Of String)())
+            Assert.True(WaitFor(Function() frm.comboCam.Items.Count = 2))
+            Assert.True(back.Said("login ok user admin camera 1 (Gate)"))
+
+            frm.btnNewCam.PerformClick()
+            Assert.Equal("1,0,Gate", CStr(Selected(frm).Tag))
+            Assert.Equal("Host: 2-Back", frm.lblHost.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CameraPickedBeforeLogin_IsTheOneLoggedInTo_AndStaysSelected()
         Using front As New Recorder("--user admin --password 1234 Lobby Door"), back As New Recorder("--user admin --password 1234 Gate Dock Roof")
             Dim frm As frmViewEdit = Editor("Front," & front.Address & ",admin,1234,1", "Back," & back.Address & ",admin,1234,1")
