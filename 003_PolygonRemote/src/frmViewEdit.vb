@@ -803,11 +803,15 @@ Public Class frmViewEdit
             If Me.CurrentViewName = ViewName Then
                 FindOpenViewDataSlotAndSave(BuildData, CInt(My.Settings.LastSlotNum))
             Else
+                ' FindOpenViewDataSlotAndSave sets LastSlotNum to the slot it fills. If all 20
+                ' slots are full, nothing is stored, LastSlotNum stays 0 and the view stays unnamed.
+                My.Settings.LastSlotNum = 0
                 FindOpenViewDataSlotAndSave(BuildData)
+                If My.Settings.LastSlotNum = 0 Then
+                    MsgBox("All 20 views are in use. Delete one to save this view.")
+                    Exit Sub
+                End If
                 Me.toolSelect.DropDownItems.Add(ViewName, Nothing, AddressOf Me.AllViews_Click)
-                ' FindOpenViewDataSlotAndSave has just set LastSlotNum to the slot it filled. If
-                ' all 20 slots were full, nothing was stored and the value is whatever it was
-                ' before.
                 Me.toolSelect.DropDownItems.Item(toolSelect.DropDownItems.Count - 1).Tag = (My.Settings.LastSlotNum)
                 Dim tmp As ToolStripMenuItem = toolSelect.DropDownItems.Item(toolSelect.DropDownItems.Count - 1)
                 tmp.DropDownItems.Add("Delete This View", Nothing, AddressOf Me.AllViews_Delete)
@@ -1050,7 +1054,8 @@ Public Class frmViewEdit
         Else
             SaveViewToSettings(Me.CurrentViewName)
         End If
-        Me.ViewChanged = False
+        ' Still unnamed when the name dialog was cancelled or no slot was free: nothing is saved.
+        If Me.CurrentViewName <> "" Then Me.ViewChanged = False
     End Sub
 
     Private Sub SaveLayoutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveLayoutToolStripMenuItem.Click
@@ -1072,7 +1077,7 @@ Public Class frmViewEdit
             If Me.CurrentViewName = "" Then
                 SaveViewToSettings(frmSaveView.txtViewName.Text)
                 Me.ViewNameLabel.Text = "VIEW: " & Me.CurrentViewName
-                Me.ViewChanged = False
+                If Me.CurrentViewName <> "" Then Me.ViewChanged = False
             Else
                 Backup = Me.CurrentViewName
                 backup1 = My.Settings.LastSlotNum

@@ -245,6 +245,24 @@ Public Class ViewEditTests
         Assert.True(refused)
         Assert.Equal("", Settings.ViewData1)
         Assert.Equal("", frm.ViewNameLabel.Text)
+        ' Cancelled, so the view is still unsaved.
+        Assert.True(frm.ViewChanged)
+    End Sub
+
+    <Fact>
+    Public Sub Save_WithAll20ViewsInUse_SaysSo_AndAddsNoEntry()
+        For i As Integer = 1 To 20
+            Settings("ViewData" & i) = "V" & i & "~1~0,0,Camera 1,15,44,80,60,1"
+        Next
+        Dim frm As frmViewEdit = Editor(Nowhere)
+        frm.btnNewCam.PerformClick()
+        Dim said As Boolean
+        WhenMessageBox(Sub(box) said = True)
+        SaveAs(frm.SaveLayoutToolStripMenuItem, "New")
+
+        Assert.True(WaitFor(Function() said))
+        Assert.Equal(20, frm.toolSelect.DropDownItems.Count)
+        Assert.True(frm.ViewChanged)
     End Sub
 
     <Fact>
