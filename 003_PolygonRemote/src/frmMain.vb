@@ -151,9 +151,9 @@ Public Class frmMain
             'Divide the number by 2
             Quotient = DecVal / 2
             'Check for remainder
-            Temp = InStr(Quotient, ".")
+            Temp = InStr(Quotient.ToString(Globalization.CultureInfo.InvariantCulture), ".")
             If Temp > 0 Then
-                Quotient = CType(Mid(Quotient, 1, Temp - 1), Double)
+                Quotient = CType(Mid(Quotient.ToString(Globalization.CultureInfo.InvariantCulture), 1, Temp - 1), Double)
             End If
             'Get remainder
             HasRemainder = DecVal Mod 2

@@ -507,9 +507,9 @@ Public Class frmViewEdit
         dblVal = CDbl(Value)
         Do
             dblTemp = dblVal / 2
-            intFlag = InStr(CStr(dblTemp), ".")
+            intFlag = InStr(dblTemp.ToString(Globalization.CultureInfo.InvariantCulture), ".")
             If intFlag > 0 Then
-                dblTemp = Mid(CStr(dblTemp), 1, intFlag - 1)
+                dblTemp = Mid(dblTemp.ToString(Globalization.CultureInfo.InvariantCulture), 1, intFlag - 1)
             End If
             intFlag = (dblVal Mod 2)
             ReDim Preserve intHolder(intCount)

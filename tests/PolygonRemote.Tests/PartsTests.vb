@@ -24,5 +24,15 @@ Public Class PartsTests
             Assert.Equal(pair(1), main.ConvertDecimalToBinary(pair(0)))
             Assert.Equal(pair(1), editor.ConvertDecimalToBinary(pair(0)))
         Next
+
+        ' The halves are cut at "." whatever the decimal separator of the user's language.
+        Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+            Assert.Equal("111", main.ConvertDecimalToBinary("7"))
+            Assert.Equal("111", editor.ConvertDecimalToBinary("7"))
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
     End Sub
 End Class
