@@ -1301,6 +1301,7 @@ Public Class frmMain
             ToolProgressBar.Maximum = CameraCount
             ToolProgressBar.Value = 0
             For Each vbLIVE In LiveXArrayProvider1.Controls
+                vbLIVE.Tag = "Disconnect" 'so LiveXArrayProvider1_OnDisconnect leaves it down
                 vbLIVE.StopX()
                 vbLIVE.Disconnect()
                 vbLIVE.DestroyX()

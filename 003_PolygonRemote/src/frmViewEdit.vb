@@ -61,6 +61,7 @@ Public Class frmViewEdit
         If Me.LiveXArrayProvider1.Controls.Count > 0 Then 'if theres any active controls, kill em'
             Dim c As AxLiveX
             For Each c In Me.LiveXArrayProvider1.Controls
+                c.Tag = "Disconnect" 'so LiveXArrayProvider1_OnDisconnect leaves it down
                 c.StopX()
                 c.Disconnect()
                 c.DestroyX()
