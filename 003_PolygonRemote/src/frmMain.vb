@@ -597,9 +597,9 @@ Public Class frmMain
 
     Private Sub GetAutoScanData()
         Dim i As Integer
-        NumAutoScanEntries = 0
+        NumAutoScanEntries = 64
         ' Reading stops at the first empty entry, so entries after a gap are ignored and
-        ' NumAutoScanEntries is the count before it.
+        ' NumAutoScanEntries is the count before it, or all 64 when none is empty.
         For i = 0 To 63
             AutoScanInfo.SetValue(GetSetting(Application.ProductName, "Settings", "AutoScan" & (i + 1).ToString, ""), i)
             If AutoScanInfo.GetValue(i) = "" Then
