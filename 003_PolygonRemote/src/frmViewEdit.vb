@@ -292,15 +292,17 @@ Public Class frmViewEdit
                 End If
                 pbxSelected = Me.PictureBoxArray1.GetIndex(pb)
                 ' The selected box is drawn in blue and the others in red.
-                If pbxSelected = Me.CurrentCamera Then
-                    pb.CreateGraphics.DrawString(strHostInfo, New Font("Arial", 9, FontStyle.Bold), ((System.Drawing.Brushes.Blue)), 5, 10)
-                    pb.CreateGraphics.DrawString(strienotokeeninfo, New Font("Arial", 9, FontStyle.Bold), ((System.Drawing.Brushes.Blue)), 5, 20)
-                    pb.CreateGraphics.DrawString("Size: " & pb.Width & "x" & pb.Height, New Font("Arial", 9, FontStyle.Bold), ((System.Drawing.Brushes.Blue)), 5, 30)
-                Else
-                    pb.CreateGraphics.DrawString(strHostInfo, New Font("Arial", 9, FontStyle.Bold), ((System.Drawing.Brushes.Red)), 5, 10)
-                    pb.CreateGraphics.DrawString(strienotokeeninfo, New Font("Arial", 9, FontStyle.Bold), ((System.Drawing.Brushes.Red)), 5, 20)
-                    pb.CreateGraphics.DrawString("Size: " & pb.Width & "x" & pb.Height, New Font("Arial", 9, FontStyle.Bold), ((System.Drawing.Brushes.Red)), 5, 30)
-                End If
+                Using g As Graphics = pb.CreateGraphics, f As New Font("Arial", 9, FontStyle.Bold)
+                    If pbxSelected = Me.CurrentCamera Then
+                        g.DrawString(strHostInfo, f, ((System.Drawing.Brushes.Blue)), 5, 10)
+                        g.DrawString(strienotokeeninfo, f, ((System.Drawing.Brushes.Blue)), 5, 20)
+                        g.DrawString("Size: " & pb.Width & "x" & pb.Height, f, ((System.Drawing.Brushes.Blue)), 5, 30)
+                    Else
+                        g.DrawString(strHostInfo, f, ((System.Drawing.Brushes.Red)), 5, 10)
+                        g.DrawString(strienotokeeninfo, f, ((System.Drawing.Brushes.Red)), 5, 20)
+                        g.DrawString("Size: " & pb.Width & "x" & pb.Height, f, ((System.Drawing.Brushes.Red)), 5, 30)
+                    End If
+                End Using
             Catch ex As Exception
             End Try
         Next
