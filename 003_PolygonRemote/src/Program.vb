@@ -1,12 +1,12 @@
 Module BrowseForFolderCode
     Private Structure BrowseInfo
         Dim hWndOwner As System.IntPtr
-        Dim pidlRoot As Integer
+        Dim pidlRoot As System.IntPtr
         Dim sDisplayName As String
         Dim sTitle As String
         Dim ulFlags As Integer
-        Dim lpfn As Integer
-        Dim lParam As Integer
+        Dim lpfn As System.IntPtr
+        Dim lParam As System.IntPtr
         Dim iImage As Integer
     End Structure
 
@@ -17,17 +17,17 @@ Module BrowseForFolderCode
     Private Const BIF_RETURNFSANCESTORS As Short = 8
     Private Const BIF_BROWSEFORCOMPUTER As Short = &H1000S
     Private Const BIF_BROWSEFORPRINTER As Short = &H2000S
-    Private Const MAX_PATH As Short = 256
+    Private Const MAX_PATH As Short = 260
 
     ' Call the required APIs.
     Private Declare Function SHGetPathFromIDList Lib "shell32.dll" Alias _
-        "SHGetPathFromIDListA" (ByVal nPidl As Integer, _
+        "SHGetPathFromIDListA" (ByVal nPidl As System.IntPtr, _
         ByVal pszPath As String) As Integer
     Private Declare Function SHBrowseForFolder Lib "shell32.dll" Alias _
         "SHBrowseForFolderA" _
-        (ByRef lpBrowseInfo As BrowseInfo) As Integer
+        (ByRef lpBrowseInfo As BrowseInfo) As System.IntPtr
     Private Declare Sub CoTaskMemFree Lib "ole32.dll" _
-        (ByVal PV_Renamed As Integer)
+        (ByVal PV_Renamed As System.IntPtr)
 
     ''' <summary>
     ''' Returns Nothing when no path can be read from the selection, or when any exception occurs;
@@ -37,7 +37,7 @@ Module BrowseForFolderCode
         Try
             Dim bInfo As BrowseInfo
             Dim r As Integer
-            Dim pidl As Integer
+            Dim pidl As System.IntPtr
             Dim path As String
 
             ' Fill the BrowseInfo structure.
