@@ -580,7 +580,7 @@ namespace LIVEXLib {
     
     /// <summary>
     /// Managed view of the _DLiveXEvents source: one .NET event per event method, typed with the
-    /// delegates of Interop.LIVEXLib.cs.
+    /// delegates of _DLiveXEvents_EventHandlers.cs.
     /// </summary>
     [ComVisible(false)]
     [TypeLibTypeAttribute(TypeLibTypeFlags.FHidden)]
