@@ -96,9 +96,9 @@ Public Class frmViewEdit
         For I As Integer = 0 To 128 'Setting for hosts starts at MultiHostF1
             MultiText.SetValue(GetSetting(Application.ProductName, "Settings", "MultiHostF" & (I + 1).ToString), I)
             If Not MultiText.GetValue(I) = "" Then
-                Dim strienotokeninfo = CStr(MultiText.GetValue(I))
-                Dim strserveradress As String = CStr(strienotokeninfo.Split(",").GetValue(0))
-                comboHost.Items.Add((I + 1).ToString + "-" + strserveradress.TrimStart(" "))
+                Dim strHostData = CStr(MultiText.GetValue(I))
+                Dim strHostName As String = CStr(strHostData.Split(",").GetValue(0))
+                comboHost.Items.Add((I + 1).ToString + "-" + strHostName.TrimStart(" "))
             End If
         Next I
         If comboHost.Items.Count > 0 Then 'If there's an item, lets set it to the first one in the list
@@ -203,7 +203,7 @@ Public Class frmViewEdit
         If Me.btnNewCam.Text = "Save" Then
             ' Only reached after Change was picked. The selected box keeps its place and size and
             ' takes the host and camera now shown in the combos.
-            Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Tag = HostIndex() & "," & Me.comboCam.SelectedIndex & "," & Split(Me.comboCam.Text, " - ").GetValue(1)
+            Me.PictureBoxArray1(Me.CurrentCamera).Tag = HostIndex() & "," & Me.comboCam.SelectedIndex & "," & Split(Me.comboCam.Text, " - ").GetValue(1)
             Me.btnNewCam.Text = "Add Camera"
             PaintDataOnPicture()
         Else
@@ -226,15 +226,15 @@ Public Class frmViewEdit
             End If
 
             'Set texted values
-            Dim CamInfo As String = Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Tag
+            Dim CamInfo As String = Me.PictureBoxArray1(Me.CurrentCamera).Tag
             ' CamInfo's camera field is a list position, so this lookup needs the same comboCam
             ' contents as when the tag was made.
             Me.lblHost.Text = "Host: " & HostItem(Split(CamInfo, ",").GetValue(0))
             Me.lblCamera.Text = (Me.comboCam.Items(CInt(Split(CamInfo, ",").GetValue(1))) & " - ") & Split(CamInfo, ",").GetValue(2)
-            Me.lblSize.Text = "Size:" & Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Width & "x" & Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Height
+            Me.lblSize.Text = "Size:" & Me.PictureBoxArray1(Me.CurrentCamera).Width & "x" & Me.PictureBoxArray1(Me.CurrentCamera).Height
             ' Location is shown relative to the drag bounds' top-left (15, 44), so a box pushed
             ' fully up-left reads 0x0.
-            Me.lblLocation.Text = "Location: " & (Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Location.X - 15) & "x" & (Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Location.Y - 44)
+            Me.lblLocation.Text = "Location: " & (Me.PictureBoxArray1(Me.CurrentCamera).Location.X - 15) & "x" & (Me.PictureBoxArray1(Me.CurrentCamera).Location.Y - 44)
         End If
 
         'Change view data
@@ -242,7 +242,7 @@ Public Class frmViewEdit
     End Sub
 
     Private Sub AddNewCameraToCanvas(ByVal CamSizeX As Integer, ByVal CamSizeY As Integer, ByVal TagData As String, Optional ByVal CamLocationX As Integer = 335, Optional ByVal CamLocationY As Integer = 173)
-        Me.PictureBoxArray1.Load(CInt(Me.PicIndex))
+        Me.PictureBoxArray1.Load(Me.PicIndex)
         With Me.PictureBoxArray1(Me.PicIndex)
             .BorderStyle = BorderStyle.FixedSingle
             .Location = New Point(CamLocationX, CamLocationY)
@@ -266,7 +266,7 @@ Public Class frmViewEdit
         ' With no cameras, the loop would only meet the hidden index-0 box, so the method exits
         ' early.
         If Not Me.CameraCount > 0 Then Exit Sub
-        Dim strienotokeeninfo As String
+        Dim strCamInfo As String
         Dim strHostInfo As String
         Dim pbxSelected As Integer
         For Each pb As PictureBox In Me.PictureBoxArray1
@@ -280,12 +280,12 @@ Public Class frmViewEdit
                 ' Catch. Tags whose indexes are out of range for the current lists are skipped the
                 ' same way.
                 strHostInfo = CStr(HostItem(pb.Tag.Split(",").GetValue(0))) 'From cameratag, get host
-                strienotokeeninfo = CInt(pb.Tag.Split(",").GetValue(1) + 1).ToString + " - " & pb.Tag.Split(",").GetValue(2) 'Define Current Cam #
+                strCamInfo = CInt(pb.Tag.Split(",").GetValue(1) + 1).ToString + " - " & pb.Tag.Split(",").GetValue(2) 'Define Current Cam #
                 If strHostInfo = Me.comboHost.Text Then 'If the host in the tag and the host box match
                     ' When the box's host is the one connected, the name stored in the tag is
                     ' replaced by the camera name now in the list.
-                    If Not strienotokeeninfo = Me.comboCam.Items(pb.Tag.Split(",").GetValue(1)) Then
-                        strienotokeeninfo = Me.comboCam.Items(pb.Tag.Split(",").GetValue(1))
+                    If Not strCamInfo = Me.comboCam.Items(pb.Tag.Split(",").GetValue(1)) Then
+                        strCamInfo = Me.comboCam.Items(pb.Tag.Split(",").GetValue(1))
                         'Add cam# to pbox
                         pb.Tag = Split(CStr(pb.Tag), ",").GetValue(0) & "," & Split(CStr(pb.Tag), ",").GetValue(1) & "," & Split(Me.comboCam.Items(pb.Tag.Split(",").GetValue(1)), " - ").GetValue(1)
                     End If
@@ -295,11 +295,11 @@ Public Class frmViewEdit
                 Using g As Graphics = pb.CreateGraphics, f As New Font("Arial", 9, FontStyle.Bold)
                     If pbxSelected = Me.CurrentCamera Then
                         g.DrawString(strHostInfo, f, ((System.Drawing.Brushes.Blue)), 5, 10)
-                        g.DrawString(strienotokeeninfo, f, ((System.Drawing.Brushes.Blue)), 5, 20)
+                        g.DrawString(strCamInfo, f, ((System.Drawing.Brushes.Blue)), 5, 20)
                         g.DrawString("Size: " & pb.Width & "x" & pb.Height, f, ((System.Drawing.Brushes.Blue)), 5, 30)
                     Else
                         g.DrawString(strHostInfo, f, ((System.Drawing.Brushes.Red)), 5, 10)
-                        g.DrawString(strienotokeeninfo, f, ((System.Drawing.Brushes.Red)), 5, 20)
+                        g.DrawString(strCamInfo, f, ((System.Drawing.Brushes.Red)), 5, 20)
                         g.DrawString("Size: " & pb.Width & "x" & pb.Height, f, ((System.Drawing.Brushes.Red)), 5, 30)
                     End If
                 End Using
@@ -332,35 +332,35 @@ Public Class frmViewEdit
         Me.lblLocation.Text = "Location: " & (Me.PictureBoxArray1(pbxsel).Location.X - 15) & "x" & (Me.PictureBoxArray1(pbxsel).Location.Y - 44)
     End Sub
 
-    Private Sub PictureBoxArray1_MouseMove1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxArray1.MouseMove
-        Dim d1, d2, d3, d4 As Integer
+    Private Sub PictureBoxArray1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBoxArray1.MouseMove
+        Dim d1, d2 As Integer
         Dim pb As PictureBox = sender
         Dim pbxselMove As Integer
-        Dim StrieInfo As String
+        Dim CamInfoData As String
         pbxselMove = Me.PictureBoxArray1.GetIndex(pb)
 
         'Set the cursors for resizing/moving
         If e.X <= 8 Then
             Me.Cursor = Cursors.SizeAll 'W
         End If
-        If e.X >= Me.PictureBoxArray1(CInt(pbxselMove)).Width - 8 Then
+        If e.X >= Me.PictureBoxArray1(pbxselMove).Width - 8 Then
             Me.Cursor = Cursors.SizeAll 'E
         End If
         If e.Y <= 8 Then
             Me.Cursor = Cursors.SizeAll 'N
         End If
-        If e.Y >= Me.PictureBoxArray1(CInt(pbxselMove)).Height - 8 Then
+        If e.Y >= Me.PictureBoxArray1(pbxselMove).Height - 8 Then
             Me.Cursor = Cursors.SizeAll 'S
         End If
         ' The corner test comes after the edge tests so that it overrides them. For a 160x120 box,
         ' the corner zone is e.X >= 142 and e.Y >= 102. Only this SizeNWSE cursor leads to
         ' resizing, because every edge sets SizeAll.
-        If e.Y >= Me.PictureBoxArray1(CInt(pbxselMove)).Height - 18 And e.X >= Me.PictureBoxArray1(CInt(pbxselMove)).Width - 18 Then
+        If e.Y >= Me.PictureBoxArray1(pbxselMove).Height - 18 And e.X >= Me.PictureBoxArray1(pbxselMove).Width - 18 Then
             Me.Cursor = Cursors.SizeNWSE 'SE
         End If
         ' The interior test runs last, so any point more than 8 px inside every edge always gets
         ' SizeAll.
-        If e.X > 8 And e.X < Me.PictureBoxArray1(CInt(pbxselMove)).Width - 8 And e.Y > 8 And e.Y < Me.PictureBoxArray1(CInt(pbxselMove)).Height - 8 Then
+        If e.X > 8 And e.X < Me.PictureBoxArray1(pbxselMove).Width - 8 And e.Y > 8 And e.Y < Me.PictureBoxArray1(pbxselMove).Height - 8 Then
             Me.Cursor = Cursors.SizeAll
         End If
 
@@ -376,16 +376,14 @@ Public Class frmViewEdit
             ' Top. Resizing uses it.
             Dim ttp As Point = Me.PointToClient(New Point(Cursor.Position.X, Cursor.Position.Y)) 'Raw screen
 
-            'd1,2,3,4 is used to get the difference between the current place you picked up the camera
+            'd1,2 is used to get the difference between the current place you picked up the camera
             'and the current location of the mouse.
-            d2 = CInt(p.Y - Me.Y1)  'Get difference between first location of CamY & current mouse pos
+            d2 = p.Y - Me.Y1  'Get difference between first location of CamY & current mouse pos
             ' e is relative to the box, and X1 was taken the same way at mouse-down, so the form
             ' offset cancels and d1 is how far the cursor has drifted from the grab point inside
             ' the box. For example, grabbed at e.X=40 and now at e.X=47, the box moves 7 right and
             ' the grab point is back under the cursor.
-            d1 = CInt(p.X - Me.X1)  'Same for CamX
-            d3 = d1
-            d4 = d2
+            d1 = p.X - Me.X1  'Same for CamX
 
             'If were moving...
             If (Me.Cursor = Cursors.SizeAll And Mode <> "Resizing") Or Mode = "Dragging" Then
@@ -393,30 +391,30 @@ Public Class frmViewEdit
                 ' Left edge is kept between 15 and 489 + (160 - Width), which is 649 - Width. For
                 ' example, a 160-wide box can sit at X 15 to 489, and a 320-wide box at X 15 to
                 ' 329.
-                If Me.PictureBoxArray1(CInt(pbxselMove)).Location.X + d3 >= 15 And Me.PictureBoxArray1(CInt(pbxselMove)).Location.X + d3 <= 489 + (160 - Me.PictureBoxArray1(CInt(pbxselMove)).Width) Then
-                    Me.PictureBoxArray1(CInt(pbxselMove)).Location = New Point(Me.PictureBoxArray1(CInt(pbxselMove)).Location.X + d3, Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y) 'x,y
+                If Me.PictureBoxArray1(pbxselMove).Location.X + d1 >= 15 And Me.PictureBoxArray1(pbxselMove).Location.X + d1 <= 489 + (160 - Me.PictureBoxArray1(pbxselMove).Width) Then
+                    Me.PictureBoxArray1(pbxselMove).Location = New Point(Me.PictureBoxArray1(pbxselMove).Location.X + d1, Me.PictureBoxArray1(pbxselMove).Location.Y) 'x,y
                 Else
-                    If (Me.PictureBoxArray1(CInt(pbxselMove)).Location.X + d3) < 15 Then
+                    If (Me.PictureBoxArray1(pbxselMove).Location.X + d1) < 15 Then
                         'Unable to go further then 15 because of left side (Width - 15)
-                        Me.PictureBoxArray1(CInt(pbxselMove)).Location = New Point(15, Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y)
+                        Me.PictureBoxArray1(pbxselMove).Location = New Point(15, Me.PictureBoxArray1(pbxselMove).Location.Y)
                     Else
-                        If Me.PictureBoxArray1(CInt(pbxselMove)).Location.X + d3 > 489 + (160 - Me.PictureBoxArray1(CInt(pbxselMove)).Width) Then
+                        If Me.PictureBoxArray1(pbxselMove).Location.X + d1 > 489 + (160 - Me.PictureBoxArray1(pbxselMove).Width) Then
                             'Unable to go further then 489 back on the right side 
-                            Me.PictureBoxArray1(CInt(pbxselMove)).Location = New Point(489 + (160 - Me.PictureBoxArray1(CInt(pbxselMove)).Width), Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y)
+                            Me.PictureBoxArray1(pbxselMove).Location = New Point(489 + (160 - Me.PictureBoxArray1(pbxselMove).Width), Me.PictureBoxArray1(pbxselMove).Location.Y)
                         End If
                     End If
                 End If
                 'y
-                If Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y + d4 >= 44 And Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y + d4 <= 397 + (120 - Me.PictureBoxArray1(CInt(pbxselMove)).Height) Then
-                    Me.PictureBoxArray1(CInt(pbxselMove)).Location = New Point(Me.PictureBoxArray1(CInt(pbxselMove)).Location.X, Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y + d4)
+                If Me.PictureBoxArray1(pbxselMove).Location.Y + d2 >= 44 And Me.PictureBoxArray1(pbxselMove).Location.Y + d2 <= 397 + (120 - Me.PictureBoxArray1(pbxselMove).Height) Then
+                    Me.PictureBoxArray1(pbxselMove).Location = New Point(Me.PictureBoxArray1(pbxselMove).Location.X, Me.PictureBoxArray1(pbxselMove).Location.Y + d2)
                 Else
-                    If (Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y + d4) < 44 Then
+                    If (Me.PictureBoxArray1(pbxselMove).Location.Y + d2) < 44 Then
                         'Unable to go further then 44 because of downside(44)
-                        Me.PictureBoxArray1(CInt(pbxselMove)).Location = New Point(Me.PictureBoxArray1(CInt(pbxselMove)).Location.X, 44)
+                        Me.PictureBoxArray1(pbxselMove).Location = New Point(Me.PictureBoxArray1(pbxselMove).Location.X, 44)
                     Else
-                        If Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y + d4 > 397 + (120 - Me.PictureBoxArray1(CInt(pbxselMove)).Height) Then
+                        If Me.PictureBoxArray1(pbxselMove).Location.Y + d2 > 397 + (120 - Me.PictureBoxArray1(pbxselMove).Height) Then
                             'Unable to go further then 397 and upside (120 high - 44 upside )
-                            Me.PictureBoxArray1(CInt(pbxselMove)).Location = New Point(Me.PictureBoxArray1(CInt(pbxselMove)).Location.X, 397 + (120 - Me.PictureBoxArray1(CInt(pbxselMove)).Height))
+                            Me.PictureBoxArray1(pbxselMove).Location = New Point(Me.PictureBoxArray1(pbxselMove).Location.X, 397 + (120 - Me.PictureBoxArray1(pbxselMove).Height))
                         End If
                     End If
                 End If
@@ -425,18 +423,18 @@ Public Class frmViewEdit
                 Mode = "Resizing"
                 ' The right and bottom edges follow the cursor 2 px beyond it. Resizing has no
                 ' bounds check, unlike dragging.
-                Me.PictureBoxArray1(CInt(pbxselMove)).Width = ttp.X - (Me.PictureBoxArray1(CInt(pbxselMove)).Left - 2)
-                Me.PictureBoxArray1(CInt(pbxselMove)).Height = ttp.Y - (Me.PictureBoxArray1(CInt(pbxselMove)).Top - 2)
-                Me.PictureBoxArray1(CInt(pbxselMove)).Refresh()
+                Me.PictureBoxArray1(pbxselMove).Width = ttp.X - (Me.PictureBoxArray1(pbxselMove).Left - 2)
+                Me.PictureBoxArray1(pbxselMove).Height = ttp.Y - (Me.PictureBoxArray1(pbxselMove).Top - 2)
+                Me.PictureBoxArray1(pbxselMove).Refresh()
             End If
         End If
 
         'Set texted values
-        StrieInfo = CStr(Me.PictureBoxArray1(CInt(pbxselMove)).Tag)
-        Me.lblHost.Text = "Host: " & HostItem(Split(StrieInfo, ",").GetValue(0))
-        Me.lblCamera.Text = CInt(Split(StrieInfo, ",").GetValue(1) + 1).ToString + " - " & Split(StrieInfo, ",").GetValue(2)
-        Me.lblSize.Text = "Size:" & Me.PictureBoxArray1(CInt(pbxselMove)).Width & "x" & Me.PictureBoxArray1(CInt(pbxselMove)).Height
-        Me.lblLocation.Text = "Location: " & (Me.PictureBoxArray1(CInt(pbxselMove)).Location.X - 15) & "x" & (Me.PictureBoxArray1(CInt(pbxselMove)).Location.Y - 44)
+        CamInfoData = CStr(Me.PictureBoxArray1(pbxselMove).Tag)
+        Me.lblHost.Text = "Host: " & HostItem(Split(CamInfoData, ",").GetValue(0))
+        Me.lblCamera.Text = CInt(Split(CamInfoData, ",").GetValue(1) + 1).ToString + " - " & Split(CamInfoData, ",").GetValue(2)
+        Me.lblSize.Text = "Size:" & Me.PictureBoxArray1(pbxselMove).Width & "x" & Me.PictureBoxArray1(pbxselMove).Height
+        Me.lblLocation.Text = "Location: " & (Me.PictureBoxArray1(pbxselMove).Location.X - 15) & "x" & (Me.PictureBoxArray1(pbxselMove).Location.Y - 44)
     End Sub
 
     Private Sub Panel1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Panel1.MouseMove
@@ -453,14 +451,14 @@ Public Class frmViewEdit
         ' tag, and then unloads the old index. PicIndex therefore grows with every click, and
         ' loops over 1 To PicIndex must expect gaps; that is why they wrap each index in Try.
         Me.PictureBoxArray1.Load(CShort(Me.PicIndex))
-        With Me.PictureBoxArray1(CInt(Me.PicIndex))
+        With Me.PictureBoxArray1(Me.PicIndex)
             .BorderStyle = BorderStyle.FixedSingle
-            .Location = Me.PictureBoxArray1(CInt(pbxS)).Location
-            .Size = Me.PictureBoxArray1(CInt(pbxS)).Size
+            .Location = Me.PictureBoxArray1(pbxS).Location
+            .Size = Me.PictureBoxArray1(pbxS).Size
             .BackColor = System.Drawing.Color.Azure
             .SizeMode = PictureBoxSizeMode.StretchImage
             .ContextMenuStrip = Me.cmsPictureBox
-            .Tag = (Me.PictureBoxArray1(CInt(pbxS)).Tag)
+            .Tag = (Me.PictureBoxArray1(pbxS).Tag)
             .Visible = True
             .BringToFront()
         End With
@@ -481,7 +479,7 @@ Public Class frmViewEdit
     Private Sub btnDeleteCam_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDeleteCam.Click
         ' This guard keeps the hidden index-0 box from ever being unloaded.
         If Not Me.CameraCount = 0 And Not Me.CurrentCamera = 0 Then
-            Me.PictureBoxArray1.Unload(CInt(Me.CurrentCamera))
+            Me.PictureBoxArray1.Unload(Me.CurrentCamera)
             Me.CameraCount -= 1
             Me.ToolStripLabel1.Text = Me.CameraCount.ToString & " Cameras"
 
@@ -556,10 +554,10 @@ Public Class frmViewEdit
         Dim Counter As Integer
         ' The number of binary digits of GetCamCount sets how many entries are listed. For
         ' example, 16 gives "10000", so five entries (indexes 0 to 4) are added.
-        Dim IntResult As String = ConvertDecimalToBinary(CStr(Me.LiveX1GetNames.GetCamCount))
+        Dim BinaryFlag As String = ConvertDecimalToBinary(CStr(Me.LiveX1GetNames.GetCamCount))
         Me.comboCam.Items.Clear() 'Clear Cam list before adding cams
-        For Counter = 0 To IntResult.Length - 1
-            Me.comboCam.Items.Add(CStr((Counter + 1).ToString + " - " & Me.LiveX1GetNames.GetCamName(CShort(Counter)))) 'Each Camera
+        For Counter = 0 To BinaryFlag.Length - 1
+            Me.comboCam.Items.Add((Counter + 1).ToString + " - " & Me.LiveX1GetNames.GetCamName(CShort(Counter))) 'Each Camera
         Next Counter
         comboHost.Refresh()
         ' "Loading Camera..." means this login came from a camera pick, so that camera plays.
@@ -600,7 +598,7 @@ Public Class frmViewEdit
 
     Private Sub comboHost_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles comboHost.SelectedIndexChanged
         timerCount = 0
-        Dim strServerNum As String = CStr(HostIndex())
+        Dim ServerNum As Integer = HostIndex()
         ' Ready is True only before the first connect and after OnDisconnect. While False, a host
         ' change just drops an existing login, and a new connection needs a later selection.
         If Ready = True Then
@@ -615,7 +613,7 @@ Public Class frmViewEdit
             'Re-populate cam combobox
             comboCam.Items.Clear()
             For I As Integer = 0 To 15
-                comboCam.Items.Add(CStr((I + 1).ToString + " - " + "Camera " + CStr(I + 1)))
+                comboCam.Items.Add((I + 1).ToString + " - " + "Camera " + CStr(I + 1))
             Next I
             ' The text is already "Connecting..." at this point, so the resulting
             ' comboCam_SelectedIndexChanged exits without starting a camera load. Reordering these
@@ -627,9 +625,9 @@ Public Class frmViewEdit
             Me.LiveX1GetNames.DefaultCam = Me.comboCam.SelectedIndex + 1
             ' Host entries are comma-separated: field 0 is the display address, 1 the IP address,
             ' 2 the user and 3 the password.
-            Me.LiveX1GetNames.IpAddress = Split(MultiText(CInt(strServerNum)), ",").GetValue(1)
-            Me.LiveX1GetNames.UserName = Split(MultiText(CInt(strServerNum)), ",").GetValue(2)
-            Me.LiveX1GetNames.Password = Split(MultiText(CInt(strServerNum)), ",").GetValue(3)
+            Me.LiveX1GetNames.IpAddress = Split(MultiText(ServerNum), ",").GetValue(1)
+            Me.LiveX1GetNames.UserName = Split(MultiText(ServerNum), ",").GetValue(2)
+            Me.LiveX1GetNames.Password = Split(MultiText(ServerNum), ",").GetValue(3)
             Me.LiveX1GetNames.Connect()
             Ready = False
         Else
@@ -652,7 +650,7 @@ Public Class frmViewEdit
         Dim ServerNumStr As String = ""
         Dim CurrentCamNum As String = ""
         Dim i As Integer
-        Dim GetClientIndex As Integer = 1
+        Dim ClientIndex As Integer = 1
 
         If Me.CameraCount = 0 Then Exit Sub
 
@@ -688,8 +686,8 @@ Public Class frmViewEdit
                         tmpControl.Name = "Test" & CStr(i)
 
                         'Add control(tmpControl) into the liveXArray control
-                        Me.LiveXArrayProvider1.SetArrayIndex(tmpControl, GetClientIndex)
-                        GetClientIndex = GetClientIndex + 1
+                        Me.LiveXArrayProvider1.SetArrayIndex(tmpControl, ClientIndex)
+                        ClientIndex = ClientIndex + 1
 
                         ServerNumStr = Split(CStr(Me.PictureBoxArray1(CShort(i)).Tag), ",").GetValue(0)
                         CurrentCamNum = Split(CStr(Me.PictureBoxArray1(CShort(i)).Tag), ",").GetValue(1)
@@ -703,7 +701,7 @@ Public Class frmViewEdit
                     End If
                 Catch ex As Exception
                 End Try
-                Me.toolProgressbar.Value = CInt(i)
+                Me.toolProgressbar.Value = i
             Next
 
         Else
@@ -804,7 +802,7 @@ Public Class frmViewEdit
             ' A matching name means overwrite the slot last loaded or saved. If LastSlotNum is 0,
             ' the first empty slot is used.
             If Me.CurrentViewName = ViewName Then
-                FindOpenViewDataSlotAndSave(BuildData, CInt(My.Settings.LastSlotNum))
+                FindOpenViewDataSlotAndSave(BuildData, My.Settings.LastSlotNum)
             Else
                 ' FindOpenViewDataSlotAndSave sets LastSlotNum to the slot it fills. If all 20
                 ' slots are full, nothing is stored, LastSlotNum stays 0 and the view stays unnamed.
@@ -1047,7 +1045,6 @@ Public Class frmViewEdit
         ' An unnamed view goes through the name dialog. A named one is saved straight back to its
         ' slot.
         If Me.CurrentViewName = "" Then
-            Dim ViewSaver As frmSaveView = New frmSaveView
             frmSaveView.ShowDialog()
             If frmSaveView.DialogResult = Windows.Forms.DialogResult.OK Then
                 SaveViewToSettings(frmSaveView.txtViewName.Text)
@@ -1070,7 +1067,6 @@ Public Class frmViewEdit
             MsgBox("There are no cameras in this view to save.")
             Exit Sub
         End If
-        Dim ViewSaver As frmSaveView = New frmSaveView
         Dim Backup As String
         Dim backup1 As Integer
         frmSaveView.ShowDialog()
@@ -1103,8 +1099,8 @@ Public Class frmViewEdit
 
     Private Sub CopyToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CopyToolStripMenuItem.Click
         'Store size of box, and the tag
-        Me.TempCopy = Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Size
-        Me.TempTag = Me.PictureBoxArray1(CInt(Me.CurrentCamera)).Tag
+        Me.TempCopy = Me.PictureBoxArray1(Me.CurrentCamera).Size
+        Me.TempTag = Me.PictureBoxArray1(Me.CurrentCamera).Tag
     End Sub
 
     Private Sub PasteToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PasteToolStripMenuItem1.Click
@@ -1122,7 +1118,7 @@ Public Class frmViewEdit
     Private Sub DeleteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteToolStripMenuItem.Click
         ' This guard keeps the hidden index-0 box from ever being unloaded.
         If Not Me.CameraCount = 0 And Not Me.CurrentCamera = 0 Then
-            Me.PictureBoxArray1.Unload(CInt(Me.CurrentCamera))
+            Me.PictureBoxArray1.Unload(Me.CurrentCamera)
             Me.CameraCount -= 1
             Me.ToolStripLabel1.Text = Me.CameraCount.ToString & " Cameras"
 
@@ -1166,9 +1162,9 @@ Public Class frmViewEdit
         For I As Integer = 0 To 128
             MultiText.SetValue(GetSetting(Application.ProductName, "Settings", "MultiHostF" & (I + 1).ToString), I)
             If I > 0 And Not MultiText.GetValue(I) = "" Then
-                Dim strienotokenserveradress = CStr(MultiText.GetValue(I))
-                Dim strtokenhostaddress As String = CStr(strienotokenserveradress.Split(",").GetValue(0))
-                Me.comboHost.Items.Add(CStr((I + 1).ToString + "-" + strtokenhostaddress.TrimStart(" ")))
+                Dim strHostData = CStr(MultiText.GetValue(I))
+                Dim strHostName As String = CStr(strHostData.Split(",").GetValue(0))
+                Me.comboHost.Items.Add((I + 1).ToString + "-" + strHostName.TrimStart(" "))
             End If
         Next I
         If comboHost.Items.Count > 0 Then 'If there's an item, lets set it to the first one in the list
@@ -1262,10 +1258,10 @@ Public Class frmViewEdit
 
             'Make the connection
             Me.LiveX1GetNames.DefaultCam = Me.comboCam.SelectedIndex + 1
-            Dim ServerNumStr As String = CStr(HostIndex())
-            Me.LiveX1GetNames.IpAddress = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(1)
-            Me.LiveX1GetNames.UserName = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(2)
-            Me.LiveX1GetNames.Password = Split(MultiText(CInt(ServerNumStr)), ",").GetValue(3)
+            Dim ServerNum As Integer = HostIndex()
+            Me.LiveX1GetNames.IpAddress = Split(MultiText(ServerNum), ",").GetValue(1)
+            Me.LiveX1GetNames.UserName = Split(MultiText(ServerNum), ",").GetValue(2)
+            Me.LiveX1GetNames.Password = Split(MultiText(ServerNum), ",").GetValue(3)
             Me.LiveX1GetNames.Connect()
         Else 'already connected
             ' PlayX runs before ChangeCamX, and the switch is skipped when the control already
