@@ -144,22 +144,22 @@ Public Class frmMain
 
         DecVal = CType(Value, Double)
         Do While True
-            Dim HasRemainder As Double
+            Dim Remainder As Double
             Dim Quotient As Double
-            Dim Temp As Integer
+            Dim DotPosition As Integer
 
             'Divide the number by 2
             Quotient = DecVal / 2
             'Check for remainder
-            Temp = InStr(Quotient.ToString(Globalization.CultureInfo.InvariantCulture), ".")
-            If Temp > 0 Then
-                Quotient = CType(Mid(Quotient.ToString(Globalization.CultureInfo.InvariantCulture), 1, Temp - 1), Double)
+            DotPosition = InStr(Quotient.ToString(Globalization.CultureInfo.InvariantCulture), ".")
+            If DotPosition > 0 Then
+                Quotient = CType(Mid(Quotient.ToString(Globalization.CultureInfo.InvariantCulture), 1, DotPosition - 1), Double)
             End If
             'Get remainder
-            HasRemainder = DecVal Mod 2
+            Remainder = DecVal Mod 2
             'Add element to array
             ReDim Preserve Factors(Ctr)
-            Factors(Ctr) = HasRemainder
+            Factors(Ctr) = Remainder
             'Increase counter
             Ctr = Ctr + 1
             'Set current number to quotient
@@ -318,13 +318,13 @@ Public Class frmMain
 
         ' Up on the first camera and Down on the last wrap around, as on the recorder, except in
         ' PTZ mode, where the arrows drive the camera.
-        If KeyValue = 38 And ComboBox1.SelectedIndex = 0 And ComboBox1.BackColor <> Color.Red Then 'up arrow
+        If KeyValue = Keys.Up And ComboBox1.SelectedIndex = 0 And ComboBox1.BackColor <> Color.Red Then 'up arrow
             ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1
             e.Handled = True
             Exit Sub
         End If
 
-        If KeyValue = 40 And ComboBox1.Items.Count > 0 And ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1 And ComboBox1.BackColor <> Color.Red Then 'down arrow
+        If KeyValue = Keys.Down And ComboBox1.Items.Count > 0 And ComboBox1.SelectedIndex = ComboBox1.Items.Count - 1 And ComboBox1.BackColor <> Color.Red Then 'down arrow
             ComboBox1.SelectedIndex = 0
             e.Handled = True
             Exit Sub
@@ -332,25 +332,25 @@ Public Class frmMain
 
         Select Case KeyValue
 
-            Case 67 'C connect
+            Case Keys.C 'C connect
                 TryToConnect(True)
 
 
-            Case 68 'D disconnect (insures all disconnect events are fired off)
+            Case Keys.D 'D disconnect (insures all disconnect events are fired off)
                 LiveX1.StopX()
                 LiveX1.Disconnect()
 
-            Case 70 'F 
+            Case Keys.F 'F 
                 LiveX1.FullScreenX()
 
-            Case 84 'T stays on top!
+            Case Keys.T 'T stays on top!
                 If Me.TopMost = False Then
                     Me.TopMost = True
                 Else
                     Me.TopMost = False
                 End If
 
-            Case 80 'P PTZ
+            Case Keys.P 'P PTZ
                 If ComboBox1.BackColor = Color.Red Then
                     ComboBox1.BackColor = Color.White 'PTZ FALSE
                     LiveX1.PTZStop()
@@ -392,7 +392,7 @@ Public Class frmMain
             e.Handled = True
         End If
 
-        If KeyValue = 83 Then 'S snapshot images
+        If KeyValue = Keys.S Then 'S snapshot images
             LiveX1.SetSnapShotFolder(SAVEPATH)
             If GetSetting(Application.ProductName, "Settings", "ShowSave", True) = False Then
                 ' Hour, minute and second are separated by "." because ":" is not allowed in
@@ -405,7 +405,7 @@ Public Class frmMain
 
         End If
 
-        If KeyValue = 79 Then
+        If KeyValue = Keys.O Then
             If ToolStripOptions.Visible = True Then 'Make sure we are allowed to change the settings
                 Dim FileSettingsDialog As New frmSettings
 
@@ -427,43 +427,43 @@ Public Class frmMain
             End If
         End If
 
-        If KeyValue = 78 Then  'New Window
-            Dim FileSettingsDialog As New frmMain()
+        If KeyValue = Keys.N Then  'New Window
+            Dim NewWindow As New frmMain()
             ' Show runs frmMain_Load first, so the size set below replaces the one Load restores.
             ' Hiding Setup marks the window as secondary.
-            FileSettingsDialog.Show()
-            FileSettingsDialog.ToolStripOptions.Visible = False
-            FileSettingsDialog.Width = NewWindowSizeWidth
-            FileSettingsDialog.Height = NewWindowSizeHeight
+            NewWindow.Show()
+            NewWindow.ToolStripOptions.Visible = False
+            NewWindow.Width = NewWindowSizeWidth
+            NewWindow.Height = NewWindowSizeHeight
         End If
 
-        If KeyValue = 88 Then  'exit
+        If KeyValue = Keys.X Then  'exit
             Application.Exit()
         End If
 
-        If KeyValue = 112 Or KeyValue = 113 Or KeyValue = 114 Or KeyValue = 115 Or KeyValue = 116 Or KeyValue = 117 Or KeyValue = 118 Or KeyValue = 119 Or KeyValue = 120 Or KeyValue = 121 Or KeyValue = 122 Then  'FN Key Hot keys
-            Dim CheckFlag As String
-            ' F1 to F11 become host indexes 0 to 10, that is KeyValue - 112.
-            If KeyValue = 112 Then KeyValue = 0
-            If KeyValue = 113 Then KeyValue = 1
-            If KeyValue = 114 Then KeyValue = 2
-            If KeyValue = 115 Then KeyValue = 3
-            If KeyValue = 116 Then KeyValue = 4
-            If KeyValue = 117 Then KeyValue = 5
-            If KeyValue = 118 Then KeyValue = 6
-            If KeyValue = 119 Then KeyValue = 7
-            If KeyValue = 120 Then KeyValue = 8
-            If KeyValue = 121 Then KeyValue = 9
-            If KeyValue = 122 Then KeyValue = 10
+        If KeyValue = Keys.F1 Or KeyValue = Keys.F2 Or KeyValue = Keys.F3 Or KeyValue = Keys.F4 Or KeyValue = Keys.F5 Or KeyValue = Keys.F6 Or KeyValue = Keys.F7 Or KeyValue = Keys.F8 Or KeyValue = Keys.F9 Or KeyValue = Keys.F10 Or KeyValue = Keys.F11 Then  'FN Key Hot keys
+            Dim MultiSlot As String
+            ' F1 to F11 become host indexes 0 to 10, that is KeyValue - Keys.F1.
+            If KeyValue = Keys.F1 Then KeyValue = 0
+            If KeyValue = Keys.F2 Then KeyValue = 1
+            If KeyValue = Keys.F3 Then KeyValue = 2
+            If KeyValue = Keys.F4 Then KeyValue = 3
+            If KeyValue = Keys.F5 Then KeyValue = 4
+            If KeyValue = Keys.F6 Then KeyValue = 5
+            If KeyValue = Keys.F7 Then KeyValue = 6
+            If KeyValue = Keys.F8 Then KeyValue = 7
+            If KeyValue = Keys.F9 Then KeyValue = 8
+            If KeyValue = Keys.F10 Then KeyValue = 9
+            If KeyValue = Keys.F11 Then KeyValue = 10
 
-            CheckFlag = MultiText.GetValue(KeyValue)
-            If CheckFlag <> "" Then
+            MultiSlot = MultiText.GetValue(KeyValue)
+            If MultiSlot <> "" Then
                 ' Switches only when the slot has an address.
-                If CheckFlag.Split(",").GetValue(1) <> "" Then
+                If MultiSlot.Split(",").GetValue(1) <> "" Then
                     LiveX1.Disconnect()
                     LiveX1.StopX()
 
-                    CurrentHost = (KeyValue + 1).ToString()
+                    CurrentHost = KeyValue + 1
                     ReadRegistryData()
                     TryToConnect(True)
                 End If
@@ -471,7 +471,7 @@ Public Class frmMain
             e.Handled = True
         End If
 
-        If KeyValue = 65 And ComboBox1.Text <> "" And ComboBox1.Text <> "Camera 1,2,3,4....." Then
+        If KeyValue = Keys.A And ComboBox1.Text <> "" And ComboBox1.Text <> "Camera 1,2,3,4....." Then
             GetAutoScanData()
             If NumAutoScanEntries <> 0 Then
                 If ComboBox1.BackColor = Color.Red Or ComboBox1.BackColor = Color.White Then
@@ -536,8 +536,8 @@ Public Class frmMain
                 ' window widened to 968 gives (968 - 8) / 640 = 1.5. LastPanelSizeX and
                 ' LastPanelSizeY must be updated after every scale, because the next ratio is
                 ' taken against them.
-                R = CSng((Me.Width - CInt(8)) / LastPanelSizeX)
-                S = CSng((Me.Height - CInt(85)) / LastPanelSizeY)
+                R = CSng((Me.Width - 8) / LastPanelSizeX)
+                S = CSng((Me.Height - 85) / LastPanelSizeY)
 
                 T_Panel.Scale(New SizeF(R, S))
                 T_Panel.Location = LiveX1.Location
@@ -548,8 +548,8 @@ Public Class frmMain
                     vbLIVE.Location = PictureBoxArray1.Item(vbLIVE.Tag).Location
                     vbLIVE.ChangeSizeX(PictureBoxArray1.Item(vbLIVE.Tag).Size.Width, PictureBoxArray1.Item(vbLIVE.Tag).Size.Height)
                 Next
-                LastPanelSizeX = Me.Width - CInt(8)
-                LastPanelSizeY = Me.Height - CInt(85)
+                LastPanelSizeX = Me.Width - 8
+                LastPanelSizeY = Me.Height - 85
 
             End If
 
@@ -646,11 +646,10 @@ Public Class frmMain
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Dim autoscanCamName As String
+        Dim autoscanHostData As String
         Dim autoscanCamNum As String
         Dim autoscanHostNum As Integer
         Dim timeLeft As String
-        Dim TmpTime As Integer
 
         ' In multi mode the title shows the view name and none of the single camera state is
         ' updated.
@@ -682,8 +681,7 @@ Public Class frmMain
 
             Try
                 If Not TimerWait Then
-                    TmpTime = LiveX1.GetCountDownTime
-                    timeLeft = TmpTime.ToString
+                    timeLeft = LiveX1.GetCountDownTime.ToString
                 End If
             Catch ex As Exception
                 'do nothing
@@ -718,24 +716,24 @@ Public Class frmMain
                         ' An auto scan entry is comma separated: field 1 is the one-based host
                         ' number, field 2 the one-based camera number and field 3 the dwell in
                         ' seconds.
-                        Dim TmpString As String = AutoScanInfo.GetValue(CurrentAutoScanEntry)
-                        autoscanHostNum = TmpString.Split(",").GetValue(1)
-                        autoscanCamNum = TmpString.Split(",").GetValue(2)
-                        AutoScanDwellTime = TmpString.Split(",").GetValue(3)
+                        Dim ScanEntry As String = AutoScanInfo.GetValue(CurrentAutoScanEntry)
+                        autoscanHostNum = ScanEntry.Split(",").GetValue(1)
+                        autoscanCamNum = ScanEntry.Split(",").GetValue(2)
+                        AutoScanDwellTime = ScanEntry.Split(",").GetValue(3)
                         CurrentAutoScanEntry = CurrentAutoScanEntry + 1
 
                         If CurrentHost = autoscanHostNum Then
                             ComboBox1.SelectedIndex = autoscanCamNum - 1
                         Else
-                            autoscanCamName = MultiText.GetValue(autoscanHostNum - 1)
+                            autoscanHostData = MultiText.GetValue(autoscanHostNum - 1)
 
-                            If autoscanCamName <> "" Then
+                            If autoscanHostData <> "" Then
                                 ' LoggedIn stays False until LiveX1_OnLoginOK runs for the new
                                 ' host, which pauses the scan count and switching in the meantime.
                                 LoggedIn = False
                                 LiveX1.Disconnect()
                                 LiveX1.StopX()
-                                CurrentHost = autoscanHostNum.ToString()
+                                CurrentHost = autoscanHostNum
 
                                 ReadRegistryData()
                                 DEFAULTCAM = autoscanCamNum
@@ -788,13 +786,13 @@ Public Class frmMain
     End Sub
 
     Private Sub toolNewWindow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolNewWindow.Click
-        Dim FileSettingsDialog As New frmMain()
+        Dim NewWindow As New frmMain()
         ' Same order as the N key in ComboBox1_KeyDown: Load runs inside Show, then the new window
         ' is marked secondary and resized.
-        FileSettingsDialog.Show()
-        FileSettingsDialog.ToolStripOptions.Visible = False
-        FileSettingsDialog.Width = NewWindowSizeWidth
-        FileSettingsDialog.Height = NewWindowSizeHeight
+        NewWindow.Show()
+        NewWindow.ToolStripOptions.Visible = False
+        NewWindow.Width = NewWindowSizeWidth
+        NewWindow.Height = NewWindowSizeHeight
     End Sub
 
     Private Sub toolStayOnTop_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolStayOnTop.Click
@@ -910,7 +908,7 @@ Public Class frmMain
 
     End Sub
 
-    Private Sub ToolStripSplitButton2_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolSelect.ButtonClick
+    Private Sub toolSelect_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles toolSelect.ButtonClick
         toolSelect.ShowDropDown()
     End Sub
 
@@ -950,7 +948,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub ToolStripOptions_MouseUp1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripOptions.MouseUp
+    Private Sub ToolStripOptions_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ToolStripOptions.MouseUp
         'If I commented out this line then the scrollwheel would change the selection of the combobox 
         ' and that is correct because it is not in focus in the normal views 
         ComboBox1.Focus()
@@ -1161,9 +1159,6 @@ Public Class frmMain
     End Function
 
     Public Sub DefaultViews_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim MenuObject As ToolStripMenuItem
-        MenuObject = CType(sender, ToolStripMenuItem)
-
         Dim T_Panel As Panel
         T_Panel = Controls("Pannel1")
 
@@ -1313,7 +1308,7 @@ Public Class frmMain
         End If
     End Sub
 
-    Private Sub Livexarrayprovider1_DblClick(ByVal ctl As AxLIVEXLib.AxLiveX) Handles LiveXArrayProvider1.DblClick
+    Private Sub LiveXArrayProvider1_DblClick(ByVal ctl As AxLIVEXLib.AxLiveX) Handles LiveXArrayProvider1.DblClick
         ctl.FullScreenX()
     End Sub
 
@@ -1338,8 +1333,8 @@ Public Class frmMain
 
                 T_Panel = Controls("Pannel1")
 
-                R = (Me.Width - CInt(8)) / LastPanelSizeX
-                S = (Me.Height - CInt(85)) / LastPanelSizeY
+                R = (Me.Width - 8) / LastPanelSizeX
+                S = (Me.Height - 85) / LastPanelSizeY
 
                 T_Panel.Scale(New SizeF(R, S))
                 T_Panel.Location = LiveX1.Location
@@ -1351,8 +1346,8 @@ Public Class frmMain
 
             End If
         End If
-        LastPanelSizeX = Me.Width - CInt(8)
-        LastPanelSizeY = Me.Height - CInt(85)
+        LastPanelSizeX = Me.Width - 8
+        LastPanelSizeY = Me.Height - 85
     End Sub
 
 End Class
