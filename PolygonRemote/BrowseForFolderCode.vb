@@ -27,7 +27,7 @@ Module BrowseForFolderCode
         "SHBrowseForFolderA" _
         (ByRef lpBrowseInfo As BrowseInfo) As System.IntPtr
     Private Declare Sub CoTaskMemFree Lib "ole32.dll" _
-        (ByVal PV_Renamed As System.IntPtr)
+        (ByVal pv As System.IntPtr)
 
     ''' <summary>
     ''' Returns Nothing when no path can be read from the selection, or when any exception occurs;
@@ -36,14 +36,13 @@ Module BrowseForFolderCode
     Public Function BrowseForFolder(ByRef dialog_title As String, ByRef frm As Form) As String
         Try
             Dim bInfo As BrowseInfo
-            Dim r As Integer
             Dim pidl As System.IntPtr
             Dim path As String
 
             ' Fill the BrowseInfo structure.
             bInfo.hWndOwner = frm.Handle
             bInfo.pidlRoot = 0
-            bInfo.sDisplayName = Space(260)
+            bInfo.sDisplayName = Space(MAX_PATH)
             bInfo.sTitle = dialog_title
 
             ' Set options as appropriate.

@@ -33,19 +33,16 @@ Public Class LiveXArrayProvider
 
     Private Sub Client_DblClick(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim ctl As AxLIVEXLib.AxLiveX = DirectCast(sender, AxLIVEXLib.AxLiveX)
-        Dim index_info As IndexInfo = GetIndexInfo(ctl)
         RaiseEvent DblClick(ctl)
     End Sub
 
     Private Sub Client_Disconnect(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim ctl As AxLIVEXLib.AxLiveX = DirectCast(sender, AxLIVEXLib.AxLiveX)
-        Dim index_info As IndexInfo = GetIndexInfo(ctl)
         RaiseEvent OnDisconnect(ctl)
     End Sub
 
     Private Sub Client_OnLoginOK(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim ctl As AxLIVEXLib.AxLiveX = DirectCast(sender, AxLIVEXLib.AxLiveX)
-        Dim index_info As IndexInfo = GetIndexInfo(ctl)
         RaiseEvent OnLoginOK(ctl)
     End Sub
 
