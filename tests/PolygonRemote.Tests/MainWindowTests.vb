@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports PolygonRemote
 
-''' <summary>Jobs 3 to 12: the main window, driven through its camera list, toolbar and View menu.</summary>
+''' <summary>The main window, driven through its camera list, toolbar and View menu.</summary>
 Public Class MainWindowTests
     Inherits ProgramTest
 

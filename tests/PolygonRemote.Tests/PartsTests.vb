@@ -1,6 +1,6 @@
 Imports PolygonRemote
 
-''' <summary>Rules of the parts the jobs rest on: the control's wrapper and the camera mask.</summary>
+''' <summary>Rules of the parts the windows rest on: the control's wrapper and the camera mask.</summary>
 Public Class PartsTests
     Inherits ProgramTest
 

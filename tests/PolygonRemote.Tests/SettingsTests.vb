@@ -1,6 +1,6 @@
 Imports PolygonRemote
 
-''' <summary>Jobs 2, 18 and 19: the settings dialog, and the trial check it serves.</summary>
+''' <summary>The settings dialog, and the trial check it serves.</summary>
 Public Class SettingsTests
     Inherits ProgramTest
 

@@ -1,6 +1,6 @@
 Imports PolygonRemote
 
-''' <summary>Job 1: the start, and the trial check that the start runs.</summary>
+''' <summary>The start, and the trial check that the start runs.</summary>
 Public Class StartTests
     Inherits ProgramTest
 

@@ -2,7 +2,7 @@ Imports System.Net.Sockets
 Imports System.Reflection
 Imports PolygonRemote
 
-''' <summary>Jobs 13 to 17: the view editor (frmViewEdit) and its name dialog (frmSaveView).</summary>
+''' <summary>The view editor (frmViewEdit) and its name dialog (frmSaveView).</summary>
 Public Class ViewEditTests
     Inherits ProgramTest
 
@@ -37,7 +37,7 @@ Public Class ViewEditTests
     End Sub
 
     <Fact>
-    Public Sub Job13_HostsListed_PickingAHostConnectsAndListsItsCameras_PickingACameraShowsIt()
+    Public Sub HostsListed_PickingAHostConnectsAndListsItsCameras_PickingACameraShowsIt()
         Using rec As New Recorder("--user admin --password 1234 Lobby Door Yard")
             Dim frm As frmViewEdit = Editor("Front," & rec.Address & ",admin,1234,1", Nowhere)
 
@@ -135,7 +135,7 @@ Public Class ViewEditTests
     End Sub
 
     <Fact>
-    Public Sub Job14_AddInThreeSizes_Select_Drag_Resize_Delete_Clear()
+    Public Sub AddInThreeSizes_Select_Drag_Resize_Delete_Clear()
         Dim frm As frmViewEdit = Editor(Nowhere)
 
         frm.rdSizeSmall.Checked = True
@@ -179,7 +179,7 @@ Public Class ViewEditTests
     End Sub
 
     <Fact>
-    Public Sub Job14_CopyPaste_AndChangeHostAndCamera()
+    Public Sub CopyPaste_AndChangeHostAndCamera()
         Dim frm As frmViewEdit = Editor(Nowhere, "Other,127.0.0.1:1,admin,1234,1")
         frm.rdSizeLarge.Checked = True
         frm.btnNewCam.PerformClick()
@@ -202,7 +202,7 @@ Public Class ViewEditTests
     End Sub
 
     <Fact>
-    Public Sub Job15_SaveAsksAName_SaveAs_LoadFromTheList_DeleteFromTheList()
+    Public Sub SaveAsksAName_SaveAs_LoadFromTheList_DeleteFromTheList()
         Dim frm As frmViewEdit = Editor(Nowhere)
         frm.btnNewCam.PerformClick()
         frm.btnNewCam.PerformClick()
@@ -315,7 +315,7 @@ Public Class ViewEditTests
     End Sub
 
     <Fact>
-    Public Sub Job16_Test_MakesEveryBoxLive_Design_ReturnsToBoxes()
+    Public Sub Test_MakesEveryBoxLive_Design_ReturnsToBoxes()
         Using front As New Recorder("--user admin --password 1234 Lobby Door Yard"), back As New Recorder("--user admin --password 1234 Gate Dock")
             Settings.ViewData1 = "Pair~2~1,1,Dock,200,44,80,60,1~0,2,Yard,15,44,160,120,1"
             Dim frm As frmViewEdit = Editor("Front," & front.Address & ",admin,1234,1", "Back," & back.Address & ",admin,1234,1")
@@ -341,7 +341,7 @@ Public Class ViewEditTests
     End Sub
 
     <Fact>
-    Public Sub Job17_EditHosts_ReadsTheHostListAgain_AndAPickConnectsToThatHost()
+    Public Sub EditHosts_ReadsTheHostListAgain_AndAPickConnectsToThatHost()
         Using front As New Recorder("--user admin --password 1234 Lobby"), back As New Recorder("--user admin --password 1234 Gate")
             Dim frm As frmViewEdit = Editor("Front," & front.Address & ",admin,1234,1", "Back,10.0.0.1,admin,1234,1")
             Assert.True(WaitFor(Function() frm.LiveX1GetNames.IsLogin))
