@@ -67,11 +67,20 @@ Friend Module TestHost
         timer.Start()
     End Sub
 
-    ''' <summary>Closes the next message box (under Mono a form of the internal type MessageBoxForm).</summary>
+    ''' <summary>
+    ''' Runs the action on the next message box (under Mono a form of the internal type MessageBoxForm),
+    ''' then closes it, and again on each tick until its handle is gone: a close that comes while the box
+    ''' is still being shown is lost.
+    ''' </summary>
     Public Sub WhenMessageBox(ByVal action As Action(Of Form))
         WhenOpen(Of Form)(Sub(f)
                               action(f)
+                              Dim timer As New Timer With {.Interval = 50}
+                              AddHandler timer.Tick, Sub()
+                                                         If f.IsHandleCreated Then f.Close() Else timer.Stop()
+                                                     End Sub
                               f.Close()
+                              timer.Start()
                           End Sub, Function(f) f.GetType().Name = "MessageBoxForm")
     End Sub
 
